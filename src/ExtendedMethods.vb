@@ -2,6 +2,7 @@ Imports System.Reflection
 
 Module ExtendedMethods
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub DoubleBuffered(ByVal dgv As DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = dgv.[GetType]()
         ' DoubleBuffered is protected on Control, so it can only be set through reflection.

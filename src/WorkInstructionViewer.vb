@@ -58,7 +58,7 @@ Public Class WorkInstructionViewer
                 If FileList.Count > 0 Then
                     ' For part 12345 at station WS1, this writes %TEMP%\12345_WS1.pdf, replacing
                     ' any earlier file of that name.
-                    PDFMerge.MergePdfFiles(FileList, IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
+                    PDFMerge.MergePdfFiles(FileList, System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
                 End If
 
                 Cursor.Current = Cursors.Default
@@ -70,8 +70,8 @@ Public Class WorkInstructionViewer
 
             ' Only the file's existence is checked, so a file left by an earlier load of the same
             ' part and station is also shown.
-            If IO.File.Exists(IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf") Then
-                wbDoc2.Navigate(IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
+            If System.IO.File.Exists(System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf") Then
+                wbDoc2.Navigate(System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
                 wbDoc2.Visible = True
                 ' With a form width of 1000, viewer 1 is 500 wide and viewer 2 is 490 wide at left
                 ' 500. With one viewer, it is 990 wide.
