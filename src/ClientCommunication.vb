@@ -36,8 +36,9 @@ Public Class ClientCommunication
         _thread_receiver.IsBackground = True
         _thread_receiver.Start()
 
-        ' Create the sending socket
-        _udpClient_sender = New UdpClient(_remoteAddress, _remotePort)
+        ' Create the sending socket. It is not connected, so a poll that finds no server is lost as
+        ' a datagram is, instead of failing the next send (Linux reports the refusal there).
+        _udpClient_sender = New UdpClient()
         _udpClient_sender.EnableBroadcast = True
     End Sub
 
@@ -57,7 +58,7 @@ Public Class ClientCommunication
 
     Sub SendData(ByVal data() As Byte)
         If (Not _udpClient_sender Is Nothing) Then
-            _udpClient_sender.Send(data, data.Length)
+            _udpClient_sender.Send(data, data.Length, _remoteAddress, _remotePort)
         End If
     End Sub
 

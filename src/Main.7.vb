@@ -37,27 +37,27 @@ Partial Public Class Main
           Select Case scanObject.StationID
             Case "1"
               txtScanBarcodeAS1.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgeAS1.Text = scanObject.BadgeScanData
               ProcessPartScanAS1()
             Case "2"
               txtScanBarcodeAS2.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgeAS2.Text = scanObject.BadgeScanData
               ProcessPartScanAS2()
             Case "3"
               txtScanBarcodeAS3.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgeAS3.Text = scanObject.BadgeScanData
               ProcessPartScanAS3()
             Case "4"
               txtScanBarcodeAS4.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgeAS4.Text = scanObject.BadgeScanData
               ProcessPartScanAS4()
             Case "5"
               txtScanBarcodePS1.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgePS1.Text = scanObject.BadgeScanData
               ProcessPartScanPS1()
             Case "6"
               txtScanBarcodePS2.Text = scanObject.PartScanData
-              txtScanBadge.Text = scanObject.BadgeScanData
+              txtScanBadgePS2.Text = scanObject.BadgeScanData
               ProcessPartScanPS2()
           End Select
         Case "ITEM SCAN"

@@ -239,9 +239,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub ProcessItemScanAS3()
-        ' CLng on the production ID throws when no part is loaded, so an item scan needs a part
-        ' first.
-        Dim Found As Boolean = ProcessItemScan(CLng(txtStationIDAS3.Text), txtScanItemAS3, StationScanItemIDAS3, CLng(txtProductionIDAS3.Text))
+        Dim Found As Boolean = ProcessItemScan(CLng(txtStationIDAS3.Text), txtScanItemAS3, StationScanItemIDAS3, txtProductionIDAS3.Text)
 
         If Found = True Then
             'FIND PTL INDEX NUMBER BASED ON ITEMID

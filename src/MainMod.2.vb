@@ -148,7 +148,7 @@ Module MainMod
         Dim PermissionOK As Boolean
 
         Try
-            cmd.CommandText = "SELECT COUNT([User].[ID]) FROM [User] LEFT JOIN [UserType] ON [User].[Type] = [UserType].[ID] WHERE [User].[UserName] = @UserName AND [UserType].[Name] = 'Admin'"
+            cmd.CommandText = "SELECT COUNT([User].[ID]) FROM [User] LEFT JOIN [UserType] ON [User].[Type] = [UserType].[Name] WHERE [User].[UserName] = @UserName AND [UserType].[Name] = 'Admin'"
             cmd.Parameters.Add(New SqlParameter("@UserName", SqlDbType.VarChar)).Value = MDI.CURRENTUSER
             cmd.Connection = MDI.DBConn
             OpenDBConnection()

@@ -426,7 +426,7 @@ Partial Class Main
     ''' and rear end covers are checked against their component records, and any other item against
     ''' its GMPartNumber.
     ''' </summary>
-    Private Function ProcessItemScan(ByVal StationID As Long, ByRef txtScan As TextBox, ByVal ItemID As Long, ByVal ProductionID As Long) As Boolean
+    Private Function ProcessItemScan(ByVal StationID As Long, ByRef txtScan As TextBox, ByVal ItemID As Long, ByVal ProductionID As String) As Boolean
         Dim cmd As New SqlCommand
         Dim sdr As SqlDataReader
         Dim sTemp As String
