@@ -477,3 +477,10 @@ INSERT INTO [User] (Name,Type,UserName,Password) VALUES ('Administrator','Admin'
 INSERT INTO [User] (Name,Type,UserName,Password) VALUES ('Work Instruction Station','Operator','WI','WI');
 
 INSERT INTO UserPermissions (UserID,PermissionID) VALUES (2,5);
+
+INSERT INTO Stations (Name,FileSuffix) VALUES ('AS1','_AS1');
+INSERT INTO Stations (Name,FileSuffix) VALUES ('AS2','_AS2');
+INSERT INTO Stations (Name,FileSuffix) VALUES ('AS3','_AS3');
+INSERT INTO Stations (Name,FileSuffix) VALUES ('AS4','_AS4');
+INSERT INTO Stations (Name,FileSuffix) VALUES ('PS1','_PS1');
+INSERT INTO Stations (Name,FileSuffix) VALUES ('PS2','_PS2');
