@@ -87,7 +87,11 @@ Friend Module Line
                    Dim grid = Forms.IO.dgInputs
                    Dim row = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value) = address)
                    If row Is Nothing Then row = grid.Rows(grid.Rows.Add(address, "False"))
-                   row.Cells(1).Value = CStr(value)
+                   ' Typed into the value cell, so the form's CellEndEdit runs as on a user's edit.
+                   grid.CurrentCell = row.Cells(1)
+                   grid.BeginEdit(True)
+                   grid.EditingControl.Text = CStr(value)
+                   grid.EndEdit()
                End Sub)
     End Sub
 
