@@ -170,10 +170,12 @@ Partial Public Class Main
         ' Any result other than OK, such as Cancel, leaves the part and totals unchanged.
         If dr = Windows.Forms.DialogResult.OK Then
             If txtProductionIDPS2.Text <> "" Then
-                ' This matches the automatic completion except that the last argument is True.
+                ' This matches the automatic completion except that the last argument is True and
+                ' the lights of picks still pending are switched off.
                 SaveProduction_RearEndCover(txtProductionIDPS2.Text, True, False, MDI.CURRENTUSER, True)
                 AddPartToTotalGrid(dgTotalsPS2, txtSAPNumberPS2.Text, True)
                 PrintLabel_RearEndCover(CLng((txtProductionIDPS2.Text)))
+                TurnOffPTL(dgPS2)
                 StationFaultPS2 = False
                 StationStatusPS2 = "NO PART"
                 StationWaitingPickPS2 = False

@@ -375,6 +375,9 @@ Partial Public Class Main
             ' SaveProductionDetail_PTL_RightSideTrimPlate. PS1 and PS2 have no cart-release or
             ' torque handling in this tick.
             For q = 0 To dgStationPTLInputsPS1.RowCount - 1
+                ' A pick that completes the part clears it; sensors listed again (links sharing a
+                ' bin) must not then fault on the empty grid.
+                If Not StationWaitingPickPS1 Then Exit For
                 If Not dgStationPTLInputsPS1.Rows(q).Cells(0).Value Is Nothing Then
                     code = dgStationPTLInputsPS1.Rows(q).Cells(0).Value
                     ItemFound = IO.ReadInput(code)
@@ -427,6 +430,7 @@ Partial Public Class Main
         ' SaveProductionDetail_PTL_RearEndCover.
         If StationWaitingPickPS2 Then
             For s = 0 To dgStationPTLInputsPS2.RowCount - 1
+                If Not StationWaitingPickPS2 Then Exit For
                 If Not dgStationPTLInputsPS2.Rows(s).Cells(0).Value Is Nothing Then
                     code = dgStationPTLInputsPS2.Rows(s).Cells(0).Value
                     ItemFound = IO.ReadInput(code)
