@@ -4,7 +4,7 @@ Partial Public Class Main
   Inherits Form
 
   Public Sub onDataReceived(ByVal ClientIPAddress As String, ByVal port As Integer, ByVal data As Byte())
-    If lblStatusAS1.InvokeRequired Or lblStatusAS2.InvokeRequired Or lblStatusAS3.InvokeRequired Or lblStatusAS4.InvokeRequired Or lblStatusPS1.InvokeRequired Or lblStatusPS2.InvokeRequired Then
+    If InvokeRequired Then
       Dim d As New SetTextCallback(AddressOf onDataReceived)
       Invoke(d, New Object() {ClientIPAddress, port, data})
     Else
