@@ -4,7 +4,7 @@ Public Class BuildTests
 
     <Fact>
     Public Sub PDFMergeJoinsEveryPageInListOrder()
-        Dim dir As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "telvitix-pdf")
+        Dim dir As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())
         System.IO.Directory.CreateDirectory(dir)
         Dim files As New List(Of String)
         For Each widths In {({100, 200}), ({300})}

@@ -125,7 +125,8 @@ Public Class StartTests
     Public Sub HelpAboutShowsTheAboutBox()
         LoginAs("admin", "admin")
         Ui.Run(Sub() Mdi.AboutToolStripMenuItem.PerformClick())
-        Assert.Contains("TelviTix", Ui.Get(Function() Forms.AboutBox.lblInfo.Text))
+        Dim info = Global.TelviTix.My.MyProject.Application.Info
+        Assert.StartsWith(info.Title & vbCrLf & "Version " & info.Version.ToString, Ui.Get(Function() Forms.AboutBox.lblInfo.Text))
         Ui.Run(Sub() Forms.AboutBox.btnOK.PerformClick())
         Assert.False(Ui.Get(Function() Forms.AboutBox.Visible))
     End Sub

@@ -77,8 +77,13 @@ Public Class WagoTests
                End Sub)
     End Sub
 
+    ' Also closes IO and Main, so the next test opens both afresh, as Production > Main does.
     Private Sub WagoLiveOff()
-        Ui.Run(Sub() SaveWagoSetup(False, "127.0.0.1", "502"))
+        Ui.Run(Sub()
+                   SaveWagoSetup(False, "127.0.0.1", "502")
+                   Forms.IO.Close()
+                   Forms.Main.Close()
+               End Sub)
     End Sub
 
     Private Sub SaveWagoSetup(ByVal live As Boolean, ByVal ip As String, ByVal port As String)
@@ -102,7 +107,7 @@ Public Class WagoTests
     End Function
 
     Private Function StartCoupler() As Process
-        Dim dll = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/WagoCoupler/bin/Debug/net10.0/WagoCoupler.dll"))
+        Dim dll = System.IO.Path.GetFullPath(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(WagoTests).Assembly.Location), "../../../../stubs/WagoCoupler/bin/Debug/net10.0/WagoCoupler.dll"))
         Dim p = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & CouplerPort) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         p.StandardOutput.ReadLine()
         Return p
