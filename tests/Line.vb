@@ -39,7 +39,13 @@ Friend Module Line
                    End Sub)
             stationsReady = True
         End If
-        Ui.Run(Sub() If Not Forms.Main.Visible Then Mdi.MainToolStripMenuItem.PerformClick())
+        ' Production > Main opens IO and Main; if a test closed either, both open afresh.
+        Ui.Run(Sub()
+                   If Forms.Main.Visible AndAlso Forms.IO.Visible Then Return
+                   Forms.IO.Close()
+                   Forms.Main.Close()
+                   Mdi.MainToolStripMenuItem.PerformClick()
+               End Sub)
     End Sub
 
     ''' <summary>A new 7-character SAP number no other test uses.</summary>
