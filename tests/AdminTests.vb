@@ -139,6 +139,7 @@ Public Class AdminTests
         Dim name = "TI-" & Tag()
         Dim pdf = System.IO.Path.Combine(System.IO.Path.GetTempPath, name & ".pdf")
         System.IO.File.WriteAllText(pdf, "%PDF-1.4")
+        Global.TelviTix.My.MySettings.Default.TestInstructionFolder = System.IO.Path.GetTempPath
         Open(Function() Mdi.TestInstructionsEntryEditToolStripMenuItem, Function() Forms.TestInstructionEntryEdit)
         ' Mono's OpenFileDialog runs its own modal form: type the path in its file name box and press Open.
         Dim chooseFile As Action(Of Form) = Sub(dialogForm)

@@ -98,6 +98,8 @@ Public Class StartTests
         Dim stationID = Db.Scalar("INSERT INTO Stations (Name) VALUES ('WS Setup Station');SELECT scope_identity();")
         LoginAs("admin", "admin")
         Dim settings = Global.TelviTix.My.MySettings.Default
+        Dim names = {"WorkstationName", "LabelPrinter", "WorkInstructionFolder", "TestInstructionFolder", "WorkStation", "WorkStationID"}
+        Dim before = names.Select(Function(n) settings(n)).ToArray
         Try
             Ui.Run(Sub()
                        Mdi.WorkstationSetupToolStripMenuItem.PerformClick()
@@ -114,8 +116,9 @@ Public Class StartTests
         Finally
             Ui.Run(Sub()
                        Forms.WorkstationSetup.Dispose()
-                       settings.WorkStation = ""
-                       settings.WorkStationID = ""
+                       For i = 0 To names.Length - 1
+                           settings(names(i)) = before(i)
+                       Next
                        settings.Save()
                    End Sub)
         End Try

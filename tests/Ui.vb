@@ -54,18 +54,28 @@ Friend Module Ui
         Mdi.Invoke(Sub()
                        Messages = New List(Of String)
                        Dim pending As New Queue(Of Object)(answers)
-                       Dim answered As New HashSet(Of Form)
+                       Dim answered As New Dictionary(Of Form, Date)
                        Dim timer As New System.Windows.Forms.Timer With {.Interval = 150}
                        AddHandler timer.Tick, Sub()
                                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                                      If Not f.Modal OrElse Not f.Visible OrElse answered.Contains(f) Then Continue For
-                                                      answered.Add(f)
+                                                      If Not f.Modal OrElse Not f.Visible Then Continue For
+                                                      If answered.ContainsKey(f) Then
+                                                          ' A window its answer did not close is cancelled, so no test hangs.
+                                                          If Now > answered(f).AddSeconds(10) Then
+                                                              Messages.Add("unanswered: " & f.Text)
+                                                              f.DialogResult = DialogResult.Cancel
+                                                              answered(f) = Now.AddYears(1)
+                                                          End If
+                                                          Continue For
+                                                      End If
+                                                      answered(f) = Now
                                                       Dim answer As Object = If(pending.Count > 0, pending.Dequeue(), DialogResult.OK)
                                                       If TypeOf answer Is DialogResult Then
                                                           Messages.Add(MessageText(f))
                                                           f.DialogResult = answer
                                                       Else
-                                                          CType(answer, Action(Of Form))(f)
+                                                          ' Run after this tick, so a box the answer opens is answered too.
+                                                          f.BeginInvoke(answer, f)
                                                       End If
                                                   Next
                                               End Sub
