@@ -17,7 +17,6 @@ Public Class TdsSession
     Private Const RpcRequest As Byte = &H3
     Private Const TabularResult As Byte = &H4
     Private Const Attention As Byte = &H6
-    Private Const TransactionManager As Byte = &HE
     Private Const Login7 As Byte = &H10
     Private Const PreLogin As Byte = &H12
 
@@ -46,12 +45,10 @@ Public Class TdsSession
 
     Private Enum Kind
         BigInt
-        Int
         Bit
         Float
         DateTime
         Text
-        Binary
     End Enum
 
     Private ReadOnly client As TcpClient
@@ -95,10 +92,6 @@ Public Class TdsSession
                     Case Attention
                         Dim w As New TokenWriter()
                         WriteDone(w, DoneToken, DoneAttn, 0, 0)
-                        Send(w)
-                    Case TransactionManager
-                        Dim w As New TokenWriter()
-                        WriteDone(w, DoneToken, 0, 0, 0)
                         Send(w)
                     Case Else
                         Dim w As New TokenWriter()
@@ -269,7 +262,6 @@ Public Class TdsSession
     Private Sub Execute(sql As String, bindings As List(Of KeyValuePair(Of String, Object)), isRpc As Boolean)
         Dim w As New TokenWriter()
         If resetRequested Then
-            If SQLitePCL.raw.sqlite3_get_autocommit(db.Handle) = 0 Then RunNonQuery("ROLLBACK")
             ' ENVCHANGE 18: reset connection acknowledged
             w.Write(EnvChangeToken)
             w.Write(CUShort(3))
@@ -348,13 +340,6 @@ Public Class TdsSession
         Return statement.Substring(0, tableEnd) & " (" & String.Join(",", columns) & ") " & statement.Substring(tableEnd).TrimStart()
     End Function
 
-    Private Sub RunNonQuery(sql As String)
-        Using cmd As SqliteCommand = db.CreateCommand()
-            cmd.CommandText = sql
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function CommandCode(statement As String) As Integer
         Dim word As String = statement.Split({" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf, "("c}, 2)(0).ToUpperInvariant()
         Select Case word
@@ -376,41 +361,28 @@ Public Class TdsSession
 
     ' ---- parameter values (TYPE_INFO and value, as SqlClient writes them) ----
 
-    ' Returns what SQLite is given: Long, Double, String (datetimes as yyyy-MM-dd HH:mm:ss.fff),
-    ' Byte() or DBNull. A bit is 0 or 1.
+    ' Returns what SQLite is given: Long, Double, String (datetimes as yyyy-MM-dd HH:mm:ss.fff) or
+    ' DBNull. A bit is 0 or 1. Only the types SqlClient sends for TelviTix's parameters are read.
     Private Function ReadValue(r As BinaryReader) As Object
         Dim type As Byte = r.ReadByte()
         Select Case type
-            Case &H30 : Return CLng(r.ReadByte())                      ' tinyint
-            Case &H34 : Return CLng(r.ReadInt16())                     ' smallint
-            Case &H38 : Return CLng(r.ReadInt32())                     ' int
-            Case &H7F : Return r.ReadInt64()                           ' bigint
-            Case &H32 : Return CLng(If(r.ReadByte() <> 0, 1, 0))       ' bit
-            Case &H3B : Return CDbl(r.ReadSingle())                    ' real
-            Case &H3E : Return r.ReadDouble()                          ' float
-            Case &H3D : Return DateText(r.ReadInt32(), r.ReadUInt32()) ' datetime
-            Case &H26, &H68, &H6D, &H6F, &H6E, &H24, &H6A, &H6C
-                ' INTN, BITN, FLTN, DATETIMN, MONEYN, GUID, DECIMALN, NUMERICN: length-prefixed
+            Case &H26, &H68, &H6D, &H6F
+                ' INTN, BITN, FLTN, DATETIMN: length-prefixed
                 r.ReadByte() ' maximum length
-                Dim scale As Integer = 0
-                If type = &H6A OrElse type = &H6C Then
-                    r.ReadByte() ' precision
-                    scale = r.ReadByte()
-                End If
                 Dim length As Integer = r.ReadByte()
                 If length = 0 Then Return DBNull.Value
-                Return FixedValue(type, r.ReadBytes(length), scale)
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD
-                ' varchar, char, nvarchar, nchar, varbinary, binary; maximum length 0xFFFF means (max), sent as PLP
+                Return FixedValue(type, r.ReadBytes(length))
+            Case &HA7, &HE7
+                ' varchar, nvarchar; maximum length 0xFFFF means (max), sent as PLP
                 Dim maxLength As Integer = r.ReadUInt16()
-                If type <> &HA5 AndAlso type <> &HAD Then r.ReadBytes(5) ' collation
+                r.ReadBytes(5) ' collation
                 If maxLength = &HFFFF Then Return Decode(type, ReadPlp(r))
                 Dim length As Integer = r.ReadUInt16()
                 Return Decode(type, If(length = &HFFFF, Nothing, r.ReadBytes(length)))
-            Case &H23, &H63, &H22
-                ' text, ntext, image
+            Case &H23, &H63
+                ' text, ntext
                 r.ReadInt32() ' maximum length
-                If type <> &H22 Then r.ReadBytes(5) ' collation
+                r.ReadBytes(5) ' collation
                 Dim length As Integer = r.ReadInt32()
                 Return Decode(type, If(length = -1, Nothing, r.ReadBytes(length)))
             Case Else
@@ -418,7 +390,7 @@ Public Class TdsSession
         End Select
     End Function
 
-    Private Shared Function FixedValue(type As Byte, data As Byte(), scale As Integer) As Object
+    Private Shared Function FixedValue(type As Byte, data As Byte()) As Object
         Select Case type
             Case &H26 ' INTN
                 Select Case data.Length
@@ -431,31 +403,15 @@ Public Class TdsSession
                 Return CLng(If(data(0) <> 0, 1, 0))
             Case &H6D ' FLTN
                 Return If(data.Length = 4, CDbl(BitConverter.ToSingle(data, 0)), BitConverter.ToDouble(data, 0))
-            Case &H6F ' DATETIMN: days and 1/300 s, or smalldatetime: days and minutes
-                If data.Length = 4 Then
-                    Return BaseDate.AddDays(BitConverter.ToUInt16(data, 0)).AddMinutes(BitConverter.ToUInt16(data, 2)).ToString("yyyy-MM-dd HH:mm:ss.fff")
-                End If
+            Case Else ' DATETIMN: days and 1/300 s
                 Return DateText(BitConverter.ToInt32(data, 0), BitConverter.ToUInt32(data, 4))
-            Case &H6E ' MONEYN
-                If data.Length = 4 Then Return BitConverter.ToInt32(data, 0) / 10000.0
-                Return ((CLng(BitConverter.ToInt32(data, 0)) << 32) Or BitConverter.ToUInt32(data, 4)) / 10000.0
-            Case &H24 ' GUID
-                Return New Guid(data).ToString()
-            Case Else ' DECIMALN, NUMERICN: sign byte, then the magnitude little-endian
-                Dim magnitude(11) As Byte
-                Array.Copy(data, 1, magnitude, 0, Math.Min(12, data.Length - 1))
-                Dim value As New Decimal(BitConverter.ToInt32(magnitude, 0), BitConverter.ToInt32(magnitude, 4), BitConverter.ToInt32(magnitude, 8), data(0) = 0, CByte(scale))
-                Return CDbl(value)
         End Select
     End Function
 
     Private Function Decode(type As Byte, data As Byte()) As Object
         If data Is Nothing Then Return DBNull.Value
-        Select Case type
-            Case &HE7, &HEF, &H63 : Return Encoding.Unicode.GetString(data)
-            Case &HA7, &HAF, &H23 : Return ansi.GetString(data)
-            Case Else : Return data
-        End Select
+        If type = &HE7 OrElse type = &H63 Then Return Encoding.Unicode.GetString(data)
+        Return ansi.GetString(data)
     End Function
 
     Private Shared Function ReadPlp(r As BinaryReader) As Byte()
@@ -503,7 +459,6 @@ Public Class TdsSession
             w.Write(CUShort(1)) ' flags: nullable
             Select Case kinds(i)
                 Case Kind.BigInt : w.Write(New Byte() {&H26, 8})
-                Case Kind.Int : w.Write(New Byte() {&H26, 4})
                 Case Kind.Bit : w.Write(New Byte() {&H68, 1})
                 Case Kind.Float : w.Write(New Byte() {&H6D, 8})
                 Case Kind.DateTime : w.Write(New Byte() {&H6F, 8})
@@ -511,9 +466,6 @@ Public Class TdsSession
                     w.Write(CByte(&HE7))
                     w.Write(CUShort(&HFFFF))
                     w.Write(Collation)
-                Case Kind.Binary ' varbinary(max)
-                    w.Write(CByte(&HA5))
-                    w.Write(CUShort(&HFFFF))
             End Select
             w.WriteBVarChar(If(name.Length > 128, name.Substring(0, 128), name))
         Next
@@ -529,14 +481,12 @@ Public Class TdsSession
     Private Function KindOf(declared As String, name As String, rows As List(Of Object()), column As Integer) As Kind
         Select Case declared
             Case "BIT" : Return Kind.Bit
-            Case "DATETIME", "SMALLDATETIME", "DATETIME2", "DATE" : Return Kind.DateTime
+            Case "DATETIME" : Return Kind.DateTime
             Case "BIGINT" : Return Kind.BigInt
-            Case "INT", "SMALLINT", "TINYINT" : Return Kind.Int
-            Case "FLOAT", "DOUBLE", "DECIMAL", "NUMERIC", "MONEY", "SMALLMONEY" : Return Kind.Float
-            Case "VARCHAR", "NVARCHAR", "CHAR", "NCHAR", "NTEXT", "UNIQUEIDENTIFIER" : Return Kind.Text
-            Case "VARBINARY", "BINARY", "IMAGE" : Return Kind.Binary
+            Case "FLOAT" : Return Kind.Float
+            Case "VARCHAR" : Return Kind.Text
         End Select
-        ' INTEGER, REAL, TEXT, BLOB: declared so, or (for an expression) the type of its first value.
+        ' INTEGER, REAL, TEXT: declared so, or (for an expression) the type of its values.
         If bitColumns.Contains(name) AndAlso declared <> "TEXT" Then Return Kind.Bit
         If dateColumns.Contains(name) AndAlso declared <> "INTEGER" AndAlso declared <> "REAL" Then Return Kind.DateTime
         Dim hasLong, hasDouble, hasText As Boolean
@@ -547,8 +497,6 @@ Public Class TdsSession
                 hasLong = True
             ElseIf TypeOf value Is Double Then
                 hasDouble = True
-            ElseIf TypeOf value Is Byte() Then
-                Return Kind.Binary
             ElseIf TypeOf value Is String Then
                 If CStr(value) <> "" Then hasText = True
                 If Not DateTextPattern.IsMatch(CStr(value)) Then allDates = False
@@ -566,19 +514,12 @@ Public Class TdsSession
     End Function
 
     Private Sub WriteValue(w As TokenWriter, kind As Kind, value As Object)
-        If kind = Kind.Text OrElse kind = Kind.Binary Then
+        If kind = Kind.Text Then
             If value Is DBNull.Value Then
                 w.Write(ULong.MaxValue) ' PLP null
                 Return
             End If
-            Dim data As Byte()
-            If TypeOf value Is Byte() Then
-                data = If(kind = Kind.Text, Encoding.Unicode.GetBytes(Encoding.UTF8.GetString(CType(value, Byte()))), CType(value, Byte()))
-            ElseIf kind = Kind.Text Then
-                data = Encoding.Unicode.GetBytes(Convert.ToString(value, CultureInfo.InvariantCulture))
-            Else
-                data = Encoding.UTF8.GetBytes(Convert.ToString(value, CultureInfo.InvariantCulture))
-            End If
+            Dim data As Byte() = Encoding.Unicode.GetBytes(Convert.ToString(value, CultureInfo.InvariantCulture))
             w.Write(CULng(data.Length))
             If data.Length > 0 Then
                 w.Write(data.Length)
@@ -623,9 +564,6 @@ Public Class TdsSession
             Case Kind.BigInt
                 w.Write(CByte(8))
                 w.Write(If(TypeOf value Is Long, CLng(value), CLng(Math.Round(number))))
-            Case Kind.Int
-                w.Write(CByte(4))
-                w.Write(CInt(Math.Max(Integer.MinValue, Math.Min(Integer.MaxValue, Math.Round(number)))))
             Case Kind.Bit
                 w.Write(CByte(1))
                 w.Write(CByte(If(number <> 0, 1, 0)))
@@ -673,7 +611,7 @@ Public Class TdsSession
                 While reader.Read()
                     Dim type As String = reader.GetString(1).Replace("[", "").Replace("]", "")
                     If type = "BIT" Then bitColumns.Add(reader.GetString(0))
-                    If type = "DATETIME" OrElse type = "SMALLDATETIME" OrElse type = "DATE" Then dateColumns.Add(reader.GetString(0))
+                    If type = "DATETIME" Then dateColumns.Add(reader.GetString(0))
                 End While
             End Using
         End Using
