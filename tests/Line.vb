@@ -40,12 +40,51 @@ Friend Module Line
             stationsReady = True
         End If
         ' Production > Main opens IO and Main; if a test closed either, both open afresh.
+        If Not Ui.Get(Function() Forms.Main.Visible AndAlso Forms.IO.Visible) Then ReopenMain()
+    End Sub
+
+    ''' <summary>Closes IO and Main and opens them again through Production > Main, for what Main
+    ''' takes up only when it loads (Company Setup's values, the parts in its totals grids).</summary>
+    Friend Sub ReopenMain()
         Ui.Run(Sub()
-                   If Forms.Main.Visible AndAlso Forms.IO.Visible Then Return
                    Forms.IO.Close()
                    Forms.Main.Close()
                    Mdi.MainToolStripMenuItem.PerformClick()
                End Sub)
+    End Sub
+
+    ''' <summary>Saves File > Company Setup with the change made.</summary>
+    Friend Sub CompanySetup(ByVal change As Action(Of Global.TelviTix.CompanySetup))
+        Ui.Run(Sub()
+                   Mdi.CompanySetupToolStripMenuItem.PerformClick()
+                   change(Forms.CompanySetup)
+                   Forms.CompanySetup.btnSave.PerformClick()
+                   Forms.CompanySetup.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>Sets Company Setup's Require Operator Badge and reopens Main to take it up.</summary>
+    Friend Sub RequireBadge(ByVal required As Boolean)
+        CompanySetup(Sub(f) f.chkRequireBadgeScanWI.Checked = required)
+        ReopenMain()
+    End Sub
+
+    ''' <summary>Answers the SupervisorPassword dialog with the supervisor password.</summary>
+    Friend ReadOnly Supervisor As Action(Of Form) = Sub(f)
+                                                        Dim d = CType(f, Global.TelviTix.SupervisorPassword)
+                                                        d.txtPassword.Text = Mdi.SUPERVISORPASSWORD
+                                                        d.OK_Button.PerformClick()
+                                                    End Sub
+
+    ''' <summary>Clicks a button of Main as a user does, on its station's tab (under Mono a button on
+    ''' a hidden tab ignores clicks). Call on the UI thread.</summary>
+    Friend Sub Press(ByVal button As Button)
+        Dim page As Control = button
+        Do Until TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        Forms.Main.TabControl1.SelectedTab = CType(page, TabPage)
+        button.PerformClick()
     End Sub
 
     ''' <summary>A new 7-character SAP number no other test uses.</summary>

@@ -5,13 +5,6 @@
 ''' </summary>
 Public Class PreAssemblyTests
 
-    ''' <summary>The supervisor dialog filled in with the seeded supervisor password.</summary>
-    Private Shared ReadOnly Supervisor As Action(Of Form) = Sub(f)
-                                                                Dim d = CType(f, Global.TelviTix.SupervisorPassword)
-                                                                d.txtPassword.Text = "super"
-                                                                d.OK_Button.PerformClick()
-                                                            End Sub
-
     ''' <summary>A control of Main by name (call on the UI thread).</summary>
     Private Shared Function C(Of T)(ByVal name As String) As T
         Return CType(CObj(Forms.Main.Controls.Find(name, True)(0)), T)
@@ -19,15 +12,7 @@ Public Class PreAssemblyTests
 
     ''' <summary>Clicks a button of Main on its station's tab, as the operator does.</summary>
     Private Shared Sub Press(ByVal name As String, ByVal ParamArray answers() As Object)
-        Ui.Run(Sub()
-                   Dim button = C(Of Button)(name)
-                   Dim page As Control = button
-                   Do Until TypeOf page Is TabPage
-                       page = page.Parent
-                   Loop
-                   Forms.Main.TabControl1.SelectedTab = CType(page, TabPage)
-                   button.PerformClick()
-               End Sub, answers)
+        Ui.Run(Sub() Line.Press(C(Of Button)(name)), answers)
     End Sub
 
     Private Shared Function StationName(ByVal station As Integer) As String
@@ -65,8 +50,7 @@ Public Class PreAssemblyTests
     ''' <summary>Main, reopened so its totals grids list the parts made since it was opened.</summary>
     Private Shared Sub ReopenMain()
         Line.OpenMain()
-        Ui.Run(Sub() Forms.Main.Close())
-        Line.OpenMain()
+        Line.ReopenMain()
     End Sub
 
     Private Shared Function LabelText() As String
@@ -96,7 +80,7 @@ Public Class PreAssemblyTests
             Assert.Equal("True", Line.Output(st & "00"))
             Assert.True(Ui.Get(Function() C(Of TextBox)("txtScanBarcode" & ps).Enabled))
             Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM " & Table(st) & " WHERE PartID=@p0", parts(11 - st))))
-            Press("btnFaultReset" & ps, Supervisor)
+            Press("btnFaultReset" & ps, Line.Supervisor)
             AwaitStatus(ps, "NO PART")
             Assert.Equal("False", Line.Output(st & "00"))
 
@@ -111,7 +95,7 @@ Public Class PreAssemblyTests
             Assert.Equal("True", Line.Output(st & "20"))
             AwaitStatus(ps, "WAITING PICK")
 
-            Press("btnRejectPart" & ps, Supervisor)
+            Press("btnRejectPart" & ps, Line.Supervisor)
             AwaitStatus(ps, "NO PART")
         Next
     End Sub
@@ -138,7 +122,7 @@ Public Class PreAssemblyTests
             Ui.Run(Sub() Ui.Scan(C(Of TextBox)("txtScanItem" & ps), "NOT-" & gm))
             AwaitStatus(ps, "WRONG PART SCANNED")
             Assert.Equal("True", Line.Output(st & "00"))
-            Press("btnFaultReset" & ps, Supervisor)
+            Press("btnFaultReset" & ps, Line.Supervisor)
             AwaitStatus(ps, "WAITING SCAN")
             Assert.Equal("False", Line.Output(st & "00"))
 
@@ -202,7 +186,7 @@ Public Class PreAssemblyTests
                        d.txtPassword.Text = "wrong"
                        d.OK_Button.PerformClick()
                        refused = If(d.Visible, d.lblError.Text, "closed")
-                       Supervisor(d)
+                       Line.Supervisor(d)
                    End Sub))
             Assert.Equal("Invalid Password", refused)
             Dim accepted = Db.Query("SELECT ID,StationComplete,StationReject,StationManualAccept FROM " & Table(st) & " WHERE PartID=@p0", parts(st)).Rows(0)
@@ -217,7 +201,7 @@ Public Class PreAssemblyTests
             ' Cancel leaves the part loaded.
             Press("btnRejectPart" & ps, New Action(Of Form)(Sub(f) CType(f, Global.TelviTix.SupervisorPassword).Cancel_Button.PerformClick()))
             Assert.NotEqual("", Ui.Get(Function() C(Of TextBox)("txtProductionID" & ps).Text))
-            Press("btnRejectPart" & ps, Supervisor)
+            Press("btnRejectPart" & ps, Line.Supervisor)
             Dim rejected = Db.Query("SELECT StationComplete,StationReject,StationManualAccept FROM " & Table(st) & " WHERE PartID=@p0 AND ID<>@p1", parts(st), accepted("ID")).Rows(0)
             Assert.Equal({False, True, False}, {CBool(rejected("StationComplete")), CBool(rejected("StationReject")), CBool(rejected("StationManualAccept"))})
             Assert.Equal(printed, LabelText().Length)
@@ -238,7 +222,7 @@ Public Class PreAssemblyTests
             Dim partID = NewPrePart(st, sap, links(st), gm, False)
             Dim printed As Integer = LabelText().Length
             ScanPart(ps, sap)
-            Press("btnAcceptPart" & ps, Supervisor)
+            Press("btnAcceptPart" & ps, Line.Supervisor)
             Dim id = CLng(Db.Scalar("SELECT ID FROM " & Table(st) & " WHERE PartID=@p0", partID))
             printedIDs(st) = id.ToString.PadLeft(10, "0"c)
             Assert.Contains("^FD" & printedIDs(st) & "^FS", LabelText().Substring(printed))
@@ -277,8 +261,8 @@ Public Class PreAssemblyTests
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM ProductionDetail WHERE ProductionID=@p0 AND Scan=1", productions(1))))
 
         ' Back to NO PART: fault reset, reject, cart clear.
-        Press("btnFaultResetAS1", Supervisor)
-        Press("btnRejectPartAS1", Supervisor)
+        Press("btnFaultResetAS1", Line.Supervisor)
+        Press("btnRejectPartAS1", Line.Supervisor)
         Line.SetInput("102", True)
         AwaitStatus("AS1", "NO PART")
         Line.SetInput("102", False)

@@ -108,15 +108,7 @@ Public Class ProductionTests
 
     ' Company Setup's badge box, saved; Main and IO are closed and Main reopened to take it up.
     Private Shared Sub RequireBadge(ByVal required As Boolean)
-        Ui.Run(Sub()
-                   Mdi.CompanySetupToolStripMenuItem.PerformClick()
-                   Forms.CompanySetup.chkRequireBadgeScanWI.Checked = required
-                   Forms.CompanySetup.btnSave.PerformClick()
-                   Forms.CompanySetup.Close()
-                   Forms.Main.Close()
-                   Forms.IO.Close()
-                   Mdi.MainToolStripMenuItem.PerformClick()
-               End Sub)
+        Line.RequireBadge(required)
         Assert.Equal(required, Ui.Get(Function() Forms.Main.txtScanBadge.Enabled))
     End Sub
 

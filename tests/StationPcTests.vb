@@ -9,13 +9,6 @@ Public Class StationPcTests
 
     Private Shared ReadOnly WaitingReply As Reflection.FieldInfo = GetType(Global.TelviTix.WorkInstructionViewer).GetField("WaitingResponseFromServer", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
-    ''' <summary>Fills in the supervisor password dialog and presses OK.</summary>
-    Private Shared ReadOnly Supervisor As Action(Of Form) = Sub(f)
-                                                                Dim d = CType(f, Global.TelviTix.SupervisorPassword)
-                                                                d.txtPassword.Text = Mdi.SUPERVISORPASSWORD
-                                                                d.OK_Button.PerformClick()
-                                                            End Sub
-
     ''' <summary>Opens Work Instructions > Work Instruction Viewer as the given station; at AS4 it
     ''' shows Main's AS4 part from the start, set in the same UI turn as it opens.</summary>
     Private Sub OpenViewer(Optional ByVal station As String = "4")
@@ -70,21 +63,6 @@ Public Class StationPcTests
         Line.SetInput("402", False)
     End Sub
 
-    ''' <summary>Saves Company Setup with one field changed.</summary>
-    Private Sub CompanySetup(ByVal change As Action(Of Global.TelviTix.CompanySetup))
-        Ui.Run(Sub()
-                   Mdi.CompanySetupToolStripMenuItem.PerformClick()
-                   change(Forms.CompanySetup)
-                   Forms.CompanySetup.btnSave.PerformClick()
-                   Forms.CompanySetup.Close()
-               End Sub)
-    End Sub
-
-    Private Sub ReopenMain()
-        Ui.Run(Sub() Forms.Main.Close())
-        Line.OpenMain()
-    End Sub
-
     <Fact>
     Public Sub GetStatusShowsTheStationAsMainReportsIt()
         Line.OpenMain()
@@ -109,8 +87,7 @@ Public Class StationPcTests
         Line.NewPart(sap)
         Dim id = Line.Build(sap, 1).Single
         Db.Query("UPDATE Production SET StationComplete3=1 WHERE ID=@p0", id)
-        CompanySetup(Sub(f) f.chkRequireBadgeScanWI.Checked = True)
-        ReopenMain()
+        Line.RequireBadge(True)
         Try
             OpenViewer()
             Assert.True(Ui.WaitFor(Function() Forms.WorkInstructionViewer.lblStatusAS1.Text = "NO PART" AndAlso Forms.WorkInstructionViewer.txtScanBadge.Enabled))
@@ -133,8 +110,7 @@ Public Class StationPcTests
             Assert.True(CBool(Db.Scalar("SELECT StationComplete4 FROM Production WHERE ID=@p0", id)))
         Finally
             CloseViewer()
-            CompanySetup(Sub(f) f.chkRequireBadgeScanWI.Checked = False)
-            ReopenMain()
+            Line.RequireBadge(False)
         End Try
     End Sub
 
@@ -167,7 +143,7 @@ Public Class StationPcTests
         Try
             Assert.True(ViewerShows("PART BARCODE SCANNED NOT FOUND"))
             Assert.Equal({"Color [Red]", "True"}, {Viewer(Function(v) v.lblStatusAS1.BackColor.ToString), Line.Output("400")})
-            Ui.Run(Sub() Forms.WorkInstructionViewer.btnFaultReset.PerformClick(), Supervisor)
+            Ui.Run(Sub() Forms.WorkInstructionViewer.btnFaultReset.PerformClick(), Line.Supervisor)
             Assert.True(ViewerShows("NO PART"))
             Assert.Equal({"Color [Yellow]", "False"}, {Viewer(Function(v) v.lblStatusAS1.BackColor.ToString), Line.Output("400")})
         Finally
@@ -182,10 +158,10 @@ Public Class StationPcTests
         Try
             Assert.True(ViewerShows("NO PART"))
             Assert.Equal("Open Cart Stop", Viewer(Function(v) v.btnReleaseCarriage.Text))
-            Ui.Run(Sub() Forms.WorkInstructionViewer.btnReleaseCarriage.PerformClick(), Supervisor)
+            Ui.Run(Sub() Forms.WorkInstructionViewer.btnReleaseCarriage.PerformClick(), Line.Supervisor)
             Assert.True(Ui.WaitFor(Function() Forms.WorkInstructionViewer.btnReleaseCarriage.Text = "Close Cart Stop"))
             Assert.Equal({"Close Cart Stop", "False"}, {Ui.Get(Function() Forms.Main.btnReleaseCarriageAS4.Text), Line.Output("401")})
-            Ui.Run(Sub() Forms.WorkInstructionViewer.btnReleaseCarriage.PerformClick(), Supervisor)
+            Ui.Run(Sub() Forms.WorkInstructionViewer.btnReleaseCarriage.PerformClick(), Line.Supervisor)
             Assert.True(Ui.WaitFor(Function() Forms.WorkInstructionViewer.btnReleaseCarriage.Text = "Open Cart Stop"))
             Assert.Equal({"Open Cart Stop", "True"}, {Ui.Get(Function() Forms.Main.btnReleaseCarriageAS4.Text), Line.Output("401")})
         Finally
@@ -214,7 +190,7 @@ Public Class StationPcTests
             Ui.Run(Sub()
                        Dim v = Forms.WorkInstructionViewer
                        If accept Then v.btnAcceptPart.PerformClick() Else v.btnRejectPart.PerformClick()
-                   End Sub, Supervisor)
+                   End Sub, Line.Supervisor)
             Assert.True(ViewerShows(If(accept, "PART ACCEPT", "PART REJECT")))
             Dim row = Db.Query("SELECT StationComplete4,StationReject4,StationManualAccept4 FROM Production WHERE ID=@p0", id).Rows(0)
             Assert.Equal({accept, Not accept, accept, False}, {CBool(row(0)), CBool(row(1)), CBool(row(2)), CBool(Line.Output("401"))})
@@ -228,7 +204,7 @@ Public Class StationPcTests
     Public Sub ElevenUnansweredPollsLogACommErrorAndPollingGoesOn()
         LoginAs("admin", "admin")
         Dim interval = Ui.Get(Function() Mdi.CLIENTSCANINTERVAL)
-        CompanySetup(Sub(f) f.txtClientScanInterval.Text = "100")
+        Line.CompanySetup(Sub(f) f.txtClientScanInterval.Text = "100")
         ' No server listens: Main is closed.
         Ui.Run(Sub() Application.OpenForms.OfType(Of Global.TelviTix.Main).ToList.ForEach(Sub(m) m.Close()))
         Dim before = CLng(Db.Scalar("SELECT ISNULL(MAX(ID),0) FROM LogError"))
@@ -243,7 +219,7 @@ Public Class StationPcTests
         Finally
             Ui.Run(Sub() Forms.WorkInstructionViewer.Close())
             Global.TelviTix.My.MySettings.Default.WorkStationID = ""
-            CompanySetup(Sub(f) f.txtClientScanInterval.Text = CStr(interval))
+            Line.CompanySetup(Sub(f) f.txtClientScanInterval.Text = CStr(interval))
         End Try
     End Sub
 

@@ -27,26 +27,13 @@ Public Class StationTests
                End Sub
     End Function
 
-    ' Clicks a button of Main as a user does: on its station's tab (a hidden button ignores clicks).
-    Private Shared Sub Press(ByVal button As Button)
-        Dim page As Control = button
-        Do Until TypeOf page Is TabPage
-            page = page.Parent
-        Loop
-        Forms.Main.TabControl1.SelectedTab = page
-        button.PerformClick()
-    End Sub
-
     Private Shared Function Password() As String
         Return Ui.Get(Function() Mdi.SUPERVISORPASSWORD)
     End Function
 
     ' Main fills its totals grids with the parts there are when it opens: reopen it from the menu.
     Private Shared Sub ReopenMain()
-        Ui.Run(Sub()
-                   Forms.Main.Close()
-                   Mdi.MainToolStripMenuItem.PerformClick()
-               End Sub)
+        Line.ReopenMain()
         Assert.Empty(Ui.Messages)
     End Sub
 
@@ -170,7 +157,7 @@ Public Class StationTests
         Assert.True(Ui.WaitFor(Function() Status(3) = "WRONG PART SCANNED/Red"), Ui.Get(Function() Status(3)))
         Assert.Equal("True", Line.Output("300"))
 
-        Ui.Run(Sub() Press(Forms.Main.btnFaultResetAS3), Supervisor("wrong", Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnFaultResetAS3), Supervisor("wrong", Password()))
         Assert.Equal("Invalid Password", DialogErrors.First)
         Assert.True(Ui.WaitFor(Function() Status(3) = "NO PART/Yellow"), Ui.Get(Function() Status(3)))
         Assert.Equal("False", Line.Output("300"))
@@ -192,10 +179,10 @@ Public Class StationTests
         Assert.True(Ui.WaitFor(Function() Status(2) = "PART NOT COMPLETE AT STATION 1/Red"), Ui.Get(Function() Status(2)))
         Assert.False(CBool(Db.Scalar("SELECT StationComplete2 FROM Production WHERE ID=@p0", id)))
 
-        Ui.Run(Sub() Press(Forms.Main.btnReleaseCarriageAS2), Supervisor(Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnReleaseCarriageAS2), Supervisor(Password()))
         Assert.Equal({"False", "Close Cart Stop"}, {Line.Output("201"), Ui.Get(Function() Forms.Main.btnReleaseCarriageAS2.Text)})
         CartClear(2)
-        Ui.Run(Sub() Press(Forms.Main.btnReleaseCarriageAS2), Supervisor(Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnReleaseCarriageAS2), Supervisor(Password()))
         Assert.Equal({"True", "Open Cart Stop"}, {Line.Output("201"), Ui.Get(Function() Forms.Main.btnReleaseCarriageAS2.Text)})
     End Sub
 
@@ -205,16 +192,7 @@ Public Class StationTests
         Dim sap As String = Nothing
         Line.NewPart(sap)
         Dim id = Line.Build(sap, 1).Single
-        Dim requireBadge = Sub(required As Boolean)
-                               Ui.Run(Sub()
-                                          Mdi.CompanySetupToolStripMenuItem.PerformClick()
-                                          Forms.CompanySetup.chkRequireBadgeScanWI.Checked = required
-                                          Forms.CompanySetup.btnSave.PerformClick()
-                                          Forms.CompanySetup.Close()
-                                      End Sub)
-                               ReopenMain()
-                           End Sub
-        requireBadge(True)
+        Line.RequireBadge(True)
         Try
             Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS1, CStr(id)))
             Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM LogStationScan WHERE StationID=1 AND BCScan=@p0", CStr(id))))
@@ -224,7 +202,7 @@ Public Class StationTests
             Assert.True(Ui.WaitFor(Function() Status(1) = "PART COMPLETE/Green"), Ui.Get(Function() Status(1)))
             CartClear(1)
         Finally
-            requireBadge(False)
+            Line.RequireBadge(False)
         End Try
 
         Assert.False(CBool(Db.Scalar("SELECT StationRework FROM Production WHERE ID=@p0", id)))
@@ -245,7 +223,7 @@ Public Class StationTests
 
         Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS1, CStr(ids(0))))
         Assert.True(Ui.WaitFor(Function() Status(1) = "WAITING PICK/Yellow"), Ui.Get(Function() Status(1)))
-        Ui.Run(Sub() Press(Forms.Main.btnAcceptPartAS1), Supervisor(Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnAcceptPartAS1), Supervisor(Password()))
         Dim row = Db.Query("SELECT StationComplete1,StationManualAccept1,StationReject1 FROM Production WHERE ID=@p0", ids(0)).Rows(0)
         Assert.Equal({True, True, False}, {CBool(row(0)), CBool(row(1)), CBool(row(2))})
         Assert.Equal({"False", "False"}, {Line.Output("120"), Line.Output("101")})
@@ -255,14 +233,14 @@ Public Class StationTests
 
         Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS1, CStr(ids(1))))
         Assert.True(Ui.WaitFor(Function() Status(1) = "WAITING PICK/Yellow"), Ui.Get(Function() Status(1)))
-        Ui.Run(Sub() Press(Forms.Main.btnRejectPartAS1), Supervisor(Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnRejectPartAS1), Supervisor(Password()))
         row = Db.Query("SELECT StationComplete1,StationManualAccept1,StationReject1 FROM Production WHERE ID=@p0", ids(1)).Rows(0)
         Assert.Equal({False, False, True}, {CBool(row(0)), CBool(row(1)), CBool(row(2))})
         Assert.Equal("1/1", Totals(1, sap))
         Assert.True(Ui.WaitFor(Function() Status(1) = "PART REJECT/Yellow"), Ui.Get(Function() Status(1)))
         CartClear(1)
 
-        Ui.Run(Sub() Press(Forms.Main.btnResetTotalsAS1), Supervisor(Password()))
+        Ui.Run(Sub() Line.Press(Forms.Main.btnResetTotalsAS1), Supervisor(Password()))
         Assert.Equal("0/0", Totals(1, sap))
     End Sub
 
