@@ -42,8 +42,8 @@ Public Class IO
 
         'real modbus stuff
         If MDI.WAGOLIVE Then
+            Dim u As New ModbusMasterUdp
             Try
-                Dim u As New ModbusMasterUdp
                 Dim ret As wmnRet = u.Connect(txtWagoIP.Text, txtWagoPort.Text)
                 If ret.Value = wmnError.no_error Then
                     ' A unit ID that is not a number from 0 to 255 throws in Convert.ToByte. The
@@ -52,12 +52,13 @@ Public Class IO
                     If ret.Value <> wmnError.no_error Then
                         LogError("Wago Write Error", "Address:" & Address & " Value:" & Value, ret.Text)
                     End If
-                    u.Disconnect()
                 Else
                     LogError("Wago Connect Error", "IP Address:" & txtWagoIP.Text & " Port:" & txtWagoPort.Text & "Unit:" & txtWagoUnitID.Text, ret.Text)
                 End If
             Catch ex As Exception
                 LogError("Wago Write Error", "Address:" & Address & " Value:" & Value, ex.ToString)
+            Finally
+                u.Disconnect()
             End Try
         End If
 
@@ -178,21 +179,21 @@ Public Class IO
 
         'read WAGOREADLENGTH inputs
         If MDI.WAGOLIVE Then
+            Dim u As New ModbusMasterUdp
             Try
                 Dim InputLength As Short = GetValue(MDI.WAGOREADLENGTH)
                 Dim startingAddress As Short = 0
-                Dim u As New ModbusMasterUdp
                 ' A VB array bound is the upper index, so this holds WAGOREADLENGTH + 1 entries.
                 ' For example, a length of 16 gives indexes 0 to 16.
                 Dim status() As Boolean = New Boolean(GetValue(MDI.WAGOREADLENGTH)) {}
                 Dim ret As wmnRet = u.Connect(txtWagoIP.Text, txtWagoPort.Text)
                 If ret.Value = wmnError.no_error Then
-                    ret = u.ReadCoils(0, Convert.ToUInt16(startingAddress), InputLength, status)
+                    ret = u.ReadCoils(Convert.ToByte(txtWagoUnitID.Text), Convert.ToUInt16(startingAddress), InputLength, status)
                     If ret.Value = wmnError.no_error Then
                         For i = 0 To dgInputs.RowCount - 1
-                            ' Only the first WAGOREADLENGTH grid rows are refreshed. Later rows
-                            ' keep their last value.
-                            If i < GetValue(MDI.WAGOREADLENGTH) Then
+                            ' Only inputs whose address lies in the WAGOREADLENGTH coils read are
+                            ' refreshed. Others keep their last value.
+                            If GetValue(dgInputs.Rows(i).Cells.Item(0).Value) < GetValue(MDI.WAGOREADLENGTH) Then
                                 If dgInputs.Rows(i).Cells.Item(0).Value Is Nothing = False Then
                                     ' The input's address text is used as an index into status, so
                                     ' addresses are zero-based coil offsets from startingAddress
@@ -209,12 +210,13 @@ Public Class IO
                     Else
                         LogError("Wago Read Error", "Read Address:" & startingAddress & " Length:" & InputLength, ret.Text)
                     End If
-                    u.Disconnect()
                 Else
                     LogError("Wago Connect Error", "IP Address:" & txtWagoIP.Text & " Port:" & txtWagoPort.Text & "Unit:" & txtWagoUnitID.Text, ret.Text)
                 End If
             Catch ex As Exception
                 LogError("Wago Read Error", "??", ex.ToString)
+            Finally
+                u.Disconnect()
             End Try
         End If
 

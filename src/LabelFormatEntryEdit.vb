@@ -36,6 +36,9 @@ Public Class LabelFormatEntryEdit
                 sql = "UPDATE CompanySetup SET RightSideTrimPlateLabelText=@LabelData"
             ElseIf cmbItem.Text = "Rear End Cover Label" Then
                 sql = "UPDATE CompanySetup SET RearEndCoverLabelText=@LabelData"
+            Else
+                MessageBox.Show("Choose a label before saving.", "Required Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             cmd.CommandText = sql
@@ -62,11 +65,11 @@ Public Class LabelFormatEntryEdit
             ' With no CompanySetup row, the text box keeps whatever it showed before.
             If dr.Read Then
                 If cmbItem.Text = "Build Label" Then
-                    txtLabelData.Text = dr("BuildLabelText")
+                    txtLabelData.Text = dr("BuildLabelText").ToString
                 ElseIf cmbItem.Text = "Right Side Trim Plate Label" Then
-                    txtLabelData.Text = dr("RightSideTrimPlateLabelText")
+                    txtLabelData.Text = dr("RightSideTrimPlateLabelText").ToString
                 ElseIf cmbItem.Text = "Rear End Cover Label" Then
-                    txtLabelData.Text = dr("RearEndCoverLabelText")
+                    txtLabelData.Text = dr("RearEndCoverLabelText").ToString
                 End If
             End If
 

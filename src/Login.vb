@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Public Class Login
+    Private DBError As Boolean = False
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnLogin.Click
         If CheckUserName(Me.txtUserName.Text.ToString, txtPassword.Text.ToString) = True Then
             MDI.MenuStrip.Enabled = True
@@ -10,7 +11,7 @@ Public Class Login
                 MsgBox("Workstation Settings have not been configured on this machine.")
             End If
             Me.Close()
-        Else
+        ElseIf Not DBError Then
             MessageBox.Show("Invalid User Name or Password. Please try again.", "Invalid Login", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtPassword.Select()
         End If
@@ -22,6 +23,7 @@ Public Class Login
     End Sub
     Private Function CheckUserName(ByVal Username As String, ByVal Password As String) As Boolean
         Dim command As New SqlCommand 
+        DBError = False
         Try
             command.CommandText = "SELECT ISNULL(ID,0) FROM [User] WHERE [UserName] = @UserName AND [Password] = @Password"
             command.Parameters.Add(New SqlParameter("@UserName", SqlDbType.VarChar)).Value = Username
@@ -38,10 +40,12 @@ Public Class Login
             End If
 
         Catch ex As Exception
-            MessageBox.Show("Error connecting to Database. Check network connection and try again.", "Error Connecting To DB", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DBError = True
+            MessageBox.Show("Error connecting to Database. Check network connection and try again." & vbCrLf & ex.Message, "Error Connecting To DB", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         Finally
             CloseDBConnection()
+            command.Dispose()
         End Try
     End Function
 
@@ -77,7 +81,7 @@ Public Class Login
             End If
 
             Me.Close()
-        Else
+        ElseIf Not DBError Then
             MessageBox.Show("Invalid User Name or Password. Please try again.", "Invalid Login", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtPassword.Select()
 

@@ -112,6 +112,8 @@ Partial Public Class Main
             ' skipped.
             If blnStationComplete = True And StationTorqueCompleteAS4 = False Then
                 CheckTorqueSequenceAS4()
+                ' A pass has already run the status check again, which finished the part.
+                If StationTorqueCompleteAS4 = True Then Exit Sub
             End If
 
             If StationTorqueCompleteAS4 = False Then

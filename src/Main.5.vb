@@ -34,8 +34,8 @@ Partial Public Class Main
         code = ""
         Good = False
         Torque = False
-        ' These flags are set once per tick, not once per station. A True left by an earlier
-        ' station is still True when a later station's block tests it.
+        ' These flags are set once per tick. UnLoadCurrentPart is cleared again before each
+        ' station's pick check, so a sensor at one station does not hold another's fault.
         UnLoadCurrentPart = False
 
         'HANDLESTATION4
@@ -147,6 +147,7 @@ Partial Public Class Main
         '*********************************************************************************************************************************************************************************************************************************
 
         If StationWaitingPickAS2 Then
+            UnLoadCurrentPart = False
             ' Same pick handling as station AS1, using the AS2 grids, flags and addresses.
             For k = 0 To dgStationPTLInputsAS2.RowCount - 1
                 If Not dgStationPTLInputsAS2.Rows(k).Cells(0).Value Is Nothing Then
@@ -223,6 +224,7 @@ Partial Public Class Main
         '*********************************************************************************************************************************************************************************************************************************
 
         If StationWaitingPickAS3 Then
+            UnLoadCurrentPart = False
             ' Same pick handling as station AS1, using the AS3 grids, flags and addresses.
             For m = 0 To dgStationPTLInputsAS3.RowCount - 1
                 If Not dgStationPTLInputsAS3.Rows(m).Cells(0).Value Is Nothing Then
@@ -297,6 +299,7 @@ Partial Public Class Main
         '*********************************************************************************************************************************************************************************************************************************
 
         If StationWaitingPickAS4 Then
+            UnLoadCurrentPart = False
             ' Same pick handling as station AS1, using the AS4 grids, flags and addresses.
             For o = 0 To dgStationPTLInputsAS4.RowCount - 1
                 If Not dgStationPTLInputsAS4.Rows(o).Cells(0).Value Is Nothing Then
@@ -371,6 +374,7 @@ Partial Public Class Main
         '*********************************************************************************************************************************************************************************************************************************
 
         If StationWaitingPickPS1 Then
+            UnLoadCurrentPart = False
             ' Same pick handling as AS1, but the pick is recorded through
             ' SaveProductionDetail_PTL_RightSideTrimPlate. PS1 and PS2 have no cart-release or
             ' torque handling in this tick.
@@ -429,6 +433,7 @@ Partial Public Class Main
         ' Same pick handling as AS1, but the pick is recorded through
         ' SaveProductionDetail_PTL_RearEndCover.
         If StationWaitingPickPS2 Then
+            UnLoadCurrentPart = False
             For s = 0 To dgStationPTLInputsPS2.RowCount - 1
                 If Not StationWaitingPickPS2 Then Exit For
                 If Not dgStationPTLInputsPS2.Rows(s).Cells(0).Value Is Nothing Then

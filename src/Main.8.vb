@@ -188,7 +188,11 @@ Partial Public Class Main
 
             ' The torque pass input is read only once no pick or scan is pending. With a
             ' production ID and no rows, only the torque result decides.
-            If StationReady And Not StationTorqueCompleteAS1 Then CheckTorqueSequenceAS1()
+            If StationReady And Not StationTorqueCompleteAS1 Then
+                CheckTorqueSequenceAS1()
+                ' A pass has already run the status check again, which finished the part.
+                If StationTorqueCompleteAS1 Then Exit Sub
+            End If
             If Not StationTorqueCompleteAS1 Then StationReady = False
 
             ' If both a pending scan and a pending pick exist, WAITING SCAN is shown first.

@@ -39,6 +39,8 @@ Partial Public Class Main
             ' once per call, not waited on.
             If PartComplete = True And StationTorqueCompleteAS2 = False Then
                 CheckTorqueSequenceAS2()
+                ' A pass has already run the status check again, which finished the part.
+                If StationTorqueCompleteAS2 = True Then Exit Sub
             End If
 
             If StationTorqueCompleteAS2 = False Then
@@ -339,6 +341,8 @@ Partial Public Class Main
 
             If PartComplete = True And StationTorqueCompleteAS3 = False Then
                 CheckTorqueSequenceAS3()
+                ' A pass has already run the status check again, which finished the part.
+                If StationTorqueCompleteAS3 = True Then Exit Sub
             End If
 
             If StationTorqueCompleteAS3 = False Then

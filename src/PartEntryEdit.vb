@@ -181,6 +181,10 @@ Public Class PartEntryEdit
 
         ClearPartItem()
         dgPartItem.Rows.Clear()
+        ClearAlert()
+        dgAlert.Rows.Clear()
+        ClearTestInstructions()
+        dgTestInstruction.Rows.Clear()
         NotSaved = False
     End Sub
 
@@ -877,7 +881,7 @@ Public Class PartEntryEdit
 
                 dgAlert.AutoResizeColumns()
 
-                NotSavedLabel = False
+                NotSavedAlert = False
                 Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception

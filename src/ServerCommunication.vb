@@ -33,10 +33,10 @@ Public Class ServerCommunication
     End Sub
 
     Public Sub SendData(address As String, port As Integer, data As Byte())
-        Dim udpClient As New UdpClient(address, port)
-        udpClient.EnableBroadcast = True
-        udpClient.Send(data, data.Length)
-        udpClient.Close()
+        Using udpClient As New UdpClient(address, port)
+            udpClient.EnableBroadcast = True
+            udpClient.Send(data, data.Length)
+        End Using
 
     End Sub
 

@@ -41,6 +41,8 @@ Public Class WorkInstructionViewer
             wbDoc1.Visible = True
 
             Try
+                ' A file left by an earlier load goes first, so only this load's merge is shown.
+                System.IO.File.Delete(System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
                 Cursor.Current = Cursors.WaitCursor
                 cmd.Connection = MDI.DBConn
 
@@ -68,8 +70,7 @@ Public Class WorkInstructionViewer
                 CloseDBConnection()
             End Try
 
-            ' Only the file's existence is checked, so a file left by an earlier load of the same
-            ' part and station is also shown.
+            ' The file exists only when this load's merge wrote it.
             If System.IO.File.Exists(System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf") Then
                 wbDoc2.Navigate(System.IO.Path.GetTempPath & PartName & "_" & My.Settings.WorkStation & ".pdf")
                 wbDoc2.Visible = True
@@ -172,6 +173,10 @@ Public Class WorkInstructionViewer
             End If
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            ' The previous part's alerts are not shown for this one.
+            pnlAlert.Visible = False
+            lblAlert.Visible = False
+            Timer2.Enabled = False
             MessageBox.Show(ex.ToString)
         Finally
             CloseDBConnection()

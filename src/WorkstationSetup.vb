@@ -51,8 +51,8 @@ Public Class WorkstationSetup
         ' The name is saved alongside the ID because loading reselects the station by its display
         ' text.
         My.Settings.WorkStation = cmbStation.Text
-        ' This needs a station chosen, as SelectedItem is Nothing otherwise.
-        My.Settings.WorkStationID = CType(cmbStation.SelectedItem, ListItem).ID.ToString
+        ' With no station chosen the ID is saved empty.
+        My.Settings.WorkStationID = If(cmbStation.SelectedItem Is Nothing, "", CType(cmbStation.SelectedItem, ListItem).ID.ToString)
         My.Settings.Save()
     End Sub
 

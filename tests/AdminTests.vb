@@ -285,6 +285,9 @@ Public Class AdminTests
         Dim file = System.IO.Path.GetTempFileName
         Open(Function() Mdi.LabelFormatEditToolStripMenuItem, Function() Forms.LabelFormatEntryEdit)
         Try
+            ' Saving before a label is chosen saves nothing.
+            Ui.Run(Sub() Forms.LabelFormatEntryEdit.btnSave.PerformClick())
+            Assert.Contains("Choose a label", Ui.Messages.Single)
             For i = 0 To 2
                 Dim n = i
                 Assert.Equal(saved(n), Ui.Get(Function()

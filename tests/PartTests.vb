@@ -108,6 +108,9 @@ Public Class PartTests
                    Pick(f.cmbPart, partID)
                    Assert.Equal(sap & " (Right Side Trim Plate)", f.cmbPart.Text)
                    Assert.Equal({"Blue", itemID, "True", "True"}, {f.txtColor.Text, CType(f.cmbItemLink.SelectedItem, ListItem).ID, CStr(f.chkIsRightSideTrimPlate.Checked), CStr(f.chkIsRearEndCover.Checked)})
+                   ' New shows neither this part's alerts nor its test instructions.
+                   f.btnNew.PerformClick()
+                   Assert.Equal({0, 0}, {f.dgAlert.Rows.Count, f.dgTestInstruction.Rows.Count})
                End Sub)
     End Sub
 
@@ -195,6 +198,7 @@ Public Class PartTests
     <Fact>
     Public Sub AlertsAreAddedLoadedEditedAndDeleted()
         Dim partID = NewPart()
+        Dim otherID = NewPart()
         OpenScreen()
         Dim alerts = Function() Db.Query("SELECT ID,Alert,ExpireDate FROM PartAlerts WHERE PartID=@p0", partID)
 
@@ -224,6 +228,19 @@ Public Class PartTests
         row = alerts().Rows.Cast(Of DataRow).Single
         Assert.Equal("Clips changed back", row(1))
         Assert.Equal(New Date(2036, 1, 2), CDate(row(2)))
+
+        ' An alert picked on this part and then saved on another part is added to the other part.
+        Ui.Run(Sub()
+                   Dim f = Forms.PartEntryEdit
+                   ClickRow(f.dgAlert, 0)
+                   Pick(f.cmbPart, otherID)
+                   f.txtAlert.Text = "Other part's clips"
+                   f.btnSaveAlert.PerformClick()
+                   Pick(f.cmbPart, partID)
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("Clips changed back", alerts().Rows.Cast(Of DataRow).Single()(1))
+        Assert.Equal("Other part's clips", CStr(Db.Scalar("SELECT Alert FROM PartAlerts WHERE PartID=@p0", otherID)))
 
         Ui.Run(Sub()
                    Dim f = Forms.PartEntryEdit

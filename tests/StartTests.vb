@@ -19,6 +19,17 @@ Public Class StartTests
         LoginAs("admin", "admin")
         Assert.True(Ui.Get(Function() Mdi.MenuStrip.Enabled))
         Assert.Equal("admin", Ui.Get(Function() Mdi.ToolStripStatusLabel.Text))
+
+        ' With the database unreachable, its error is shown and not an invalid login.
+        Dim connection = Ui.Get(Function() Mdi.DBConn.ConnectionString)
+        Ui.Run(Sub() Mdi.DBConn.ConnectionString = "Data Source=127.0.0.1,1;Initial Catalog=TelviTix;User ID=sa;Password=x;Connect Timeout=2")
+        Try
+            LoginAs("admin", "admin")
+            Assert.Contains(Ui.Messages, Function(m) m.StartsWith("Error connecting to Database"))
+            Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("Invalid User Name"))
+        Finally
+            Ui.Run(Sub() Mdi.DBConn.ConnectionString = connection)
+        End Try
     End Sub
 
     <Fact>
@@ -113,6 +124,15 @@ Public Class StartTests
                    End Sub)
             Assert.Equal({"PC-7", "/tmp/printer", "/tmp/wi/", "/tmp/ti/", "WS Setup Station", CStr(stationID)},
                          {settings.WorkstationName, settings.LabelPrinter, settings.WorkInstructionFolder, settings.TestInstructionFolder, settings.WorkStation, settings.WorkStationID})
+
+            ' With no station chosen the rest is saved and the station is left empty.
+            Ui.Run(Sub()
+                       Dim f = Forms.WorkstationSetup
+                       f.cmbStation.SelectedIndex = -1
+                       f.txtWorkstationName.Text = "PC-8"
+                       f.btnSave.PerformClick()
+                   End Sub)
+            Assert.Equal({"PC-8", "", ""}, {settings.WorkstationName, settings.WorkStation, settings.WorkStationID})
         Finally
             Ui.Run(Sub()
                        Forms.WorkstationSetup.Dispose()

@@ -111,6 +111,70 @@ Public Class StationTests
     End Sub
 
     <Fact>
+    Public Sub TorquePassAlreadyOnCompletesThePartOnceAtEachStation()
+        Line.OpenMain()
+        Dim sap As String = Nothing
+        Dim partID = Line.NewPart(sap)
+        For n = 1 To 4
+            Line.AddStationTorque(partID, n, True, False, False)
+        Next
+        ReopenMain()
+        Dim id = Line.Build(sap, 1).Single
+        For n = 1 To 4
+            Dim s = n
+            Line.SetInput(s & "07", True)
+            Ui.Run(Sub() Ui.Scan(CType(Forms.Main.Controls.Find("txtScanBarcodeAS" & s, True).Single, TextBox), CStr(id)))
+            Assert.True(Ui.WaitFor(Function() Status(s) = "PART COMPLETE/Green"), Ui.Get(Function() Status(s)))
+            Assert.Equal("1/0", Totals(s, sap))
+            Line.SetInput(s & "07", False)
+            CartClear(s)
+            ' One torque start pulse at a time: Mono's grid fails removing one of two pulse rows.
+            Assert.True(Ui.WaitFor(Function() Line.Output(s & "06") = "False"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub APickSensorOnAtAS1DoesNotHoldTheWrongPickFaultAtAS2()
+        Line.OpenMain()
+        Dim sap As String = Nothing
+        Dim partID = Line.NewPart(sap)
+        Line.AddStationItem(partID, 1, Line.NewItem("GM1-" & sap), True, False, 0)
+        Line.AddStationItem(partID, 2, Line.NewItem("GM2-" & sap), True, False, 0)
+        Dim otherSap As String = Nothing
+        Dim other = Line.NewPart(otherSap)
+        Line.AddStationItem(other, 1, Line.NewItem("GO1-" & otherSap), True, False, 1)
+        Line.AddStationItem(other, 2, Line.NewItem("GO2-" & otherSap), True, False, 1)
+        Dim ids = Line.Build(sap, 2)
+        Dim pick = Sub(address As String, n As Integer, expected As String)
+                       Line.SetInput(address, True)
+                       Assert.True(Ui.WaitFor(Function() Status(n) = expected), Ui.Get(Function() Status(n)))
+                   End Sub
+
+        Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS1, CStr(ids(0))))
+        pick("110", 1, "PART COMPLETE/Green")
+        Line.SetInput("110", False)
+        CartClear(1)
+        Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS2, CStr(ids(0))))
+        Ui.Run(Sub() Ui.Scan(Forms.Main.txtScanBarcodeAS1, CStr(ids(1))))
+        Assert.True(Ui.WaitFor(Function() Status(1) = "WAITING PICK/Yellow" AndAlso Status(2) = "WAITING PICK/Yellow"), Ui.Get(Function() Status(2)))
+
+        pick("211", 2, "WRONG PART PICKED/Red")
+        pick("111", 1, "WRONG PART PICKED/Red")
+        Line.SetInput("211", False)
+        Assert.True(Ui.WaitFor(Function() Status(2) = "WAITING PICK/Yellow"), Ui.Get(Function() Status(2)))
+        Assert.Equal("False", Line.Output("200"))
+
+        Line.SetInput("111", False)
+        Assert.True(Ui.WaitFor(Function() Status(1) = "WAITING PICK/Yellow"), Ui.Get(Function() Status(1)))
+        pick("110", 1, "PART COMPLETE/Green")
+        pick("210", 2, "PART COMPLETE/Green")
+        Line.SetInput("110", False)
+        Line.SetInput("210", False)
+        CartClear(1)
+        CartClear(2)
+    End Sub
+
+    <Fact>
     Public Sub WrongPickAndWrongScanFaultAS1()
         Line.OpenMain()
         Dim sap As String = Nothing

@@ -29,7 +29,11 @@ Public Class WagoTests
             u.Connect("127.0.0.1", CouplerPort)
             Assert.Equal(wmnError.no_error, u.WriteSingleCoil(0, 7, True).Value)
             u.Disconnect()
-            Ui.Run(Sub() Forms.IO.ReadInput("7"))
+            ' An input beyond the 16 coils read comes first and keeps its value.
+            Ui.Run(Sub()
+                       Forms.IO.ReadInput("40")
+                       Forms.IO.ReadInput("7")
+                   End Sub)
             Assert.True(Ui.WaitFor(Function() Forms.IO.ReadInput("7") = "True", 5))
         Finally
             WagoLiveOff()
