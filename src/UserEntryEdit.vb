@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 
 Public Class UserEntryEdit
+    Private DBError As Boolean = False
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim Result As DialogResult = MessageBox.Show _
@@ -201,7 +202,7 @@ Public Class UserEntryEdit
                 Finally
                     CloseDBConnection()
                 End Try
-            Else
+            ElseIf Not DBError Then
                 MessageBox.Show("This Username is already being used. Usernames must be unique.", "Username Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Else
@@ -212,6 +213,7 @@ Public Class UserEntryEdit
     Private Function CheckUserName(ByVal Username As String, ByVal UserID As String) As Boolean
         Dim sqlcmd As New SqlCommand
         Dim NumOfRecords As Integer = 0
+        DBError = False
         Try
             sqlcmd.Connection = MDI.DBConn
             OpenDBConnection()
@@ -230,6 +232,7 @@ Public Class UserEntryEdit
                 Return False
             End If
         Catch ex As Exception
+            DBError = True
             MessageBox.Show(ex.ToString)
             Return False
         Finally

@@ -275,6 +275,16 @@ Public Class AdminTests
                End Sub)
         Assert.Equal({"Name, Type, Username, and Password are required before saving.", "This Username is already being used. Usernames must be unique."}, Ui.Messages)
         Assert.Equal(before, CInt(Db.Scalar("SELECT COUNT(*) FROM [User]")))
+
+        ' With the database unreachable, its error is shown and not a username in use.
+        Dim connection = Ui.Get(Function() Mdi.DBConn.ConnectionString)
+        Ui.Run(Sub()
+                   Mdi.DBConn.ConnectionString = "Data Source=127.0.0.1,1;Initial Catalog=TelviTix;User ID=sa;Password=x;Connect Timeout=2"
+                   Forms.UserEntryEdit.txtUserName.Text = "free-" & Tag()
+                   Forms.UserEntryEdit.btnSave.PerformClick()
+                   Mdi.DBConn.ConnectionString = connection
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("This Username"))
     End Sub
 
     <Fact>
