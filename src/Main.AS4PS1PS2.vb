@@ -1,5 +1,4 @@
 Imports System.Drawing.Color
-Imports WagoModbusNet.WagoModbus
 Imports System
 Imports System.Data.OleDb
 

@@ -1,4 +1,12 @@
 Imports System.Threading
+Imports System.xml.XPath
+Imports System.Deployment.Application
+Imports System.Data.SqlClient
+Imports System.drawing.printing
+Imports System.drawing
+Imports System.Drawing.Drawing2D
+Imports System.Windows.Forms
+Imports System.Net.Mail
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Main
@@ -80,6 +88,10 @@ Partial Public Class Main
     Friend WithEvents Label117 As System.Windows.Forms.Label
     Friend WithEvents txtScanBarcodePS2 As System.Windows.Forms.TextBox
 
+
+#Region " Windows Form Designer generated code "
+
+#End Region
 
 #Region " Variables "
 
