@@ -1,15 +1,6 @@
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-#Region "MDI"
-
-#Region "Process Station - Rear End Cover"
-#End Region
-
-
-#Region "Torque"
-#End Region
-
 #Region "Process Station - Rear End Cover"
     Private Sub ProcessItemScanPS2()
         Dim ItemFound As Boolean
@@ -232,8 +223,6 @@ Partial Public Class Main
 
     End Sub
     Public Delegate Sub SetTextCallback(ByVal ClientIPAddress As String, ByVal port As Integer, ByVal data As Byte())
-
-#End Region
 
 #End Region
 

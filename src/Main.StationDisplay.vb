@@ -1,18 +1,13 @@
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-#Region "Variable Declarations"
-    ' Current state
-
-#End Region ' Variable Declarations
-
 #Region "Functions / Subs"
     ''' <summary>
     ''' Fault takes priority over completion, so a station that is both faulted and complete shows
     ''' red. The status text is shown unchanged in every state, and every label is made visible.
     ''' </summary>
     Private Sub UpdateStationDisplay()
-        'Abnormal Stations
+        'Assembly Stations
         If StationFaultAS1 = True Then
             lblStatusAS1.Text = StationStatusAS1
             lblStatusAS1.BackColor = Color.Red

@@ -88,23 +88,4 @@ Partial Public Class Main
     Friend WithEvents Label117 As System.Windows.Forms.Label
     Friend WithEvents txtScanBarcodePS2 As System.Windows.Forms.TextBox
 
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-#Region " Variables "
-
-
-
-    'AS STATION SIGNALS
-    'COMMON SIGNALS
-
-    'PRE- ASSEMBLY STATIONS
-
-    'SERVER 
-
-#End Region
-
-
 End Class
