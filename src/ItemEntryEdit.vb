@@ -12,7 +12,7 @@ Public Class ItemEntryEdit
 
 #Region "Functions"
     Private Sub LoadItems()
-        Dim conn As New SqlCommand
+        Dim cmd As New SqlCommand
         Dim reader As SqlDataReader
         Dim sSQL As String
 
@@ -21,13 +21,13 @@ Public Class ItemEntryEdit
 
             cmbItem.Items.Clear()
 
-            conn.Connection = MDI.DBConn
+            cmd.Connection = MDI.DBConn
             OpenDBConnection()
 
             sSQL = "SELECT ID,SAPNumber,GMPartNumber,ItemNumber,Description FROM Items ORDER BY SAPNumber"
 
-            conn.CommandText = sSQL
-            reader = conn.ExecuteReader
+            cmd.CommandText = sSQL
+            reader = cmd.ExecuteReader
 
             Do While reader.Read
                 cmbItem.Items.Add(New ListItem(CStr(reader("ID")), CStr(reader("SAPNumber"))))
@@ -112,7 +112,7 @@ Public Class ItemEntryEdit
     End Sub
 
     Public Sub SaveItem(Optional ReloadItem As Object = True)
-        Dim conn As New SqlCommand
+        Dim cmd As New SqlCommand
         Dim sSQL As String
 
         ' An empty SAP number stops the save before any database work and only shows a message.
@@ -124,7 +124,7 @@ Public Class ItemEntryEdit
                 Try
                     Cursor.Current = Cursors.WaitCursor
 
-                    conn.Connection = MDI.DBConn
+                    cmd.Connection = MDI.DBConn
                     OpenDBConnection()
 
                     ' An empty ID means a new item, so it is inserted. Otherwise the row with that
@@ -145,37 +145,37 @@ Public Class ItemEntryEdit
 
                         ' @ID is added only for the update, because the insert text does not
                         ' reference it.
-                        conn.Parameters.Add(New SqlParameter("@ID", SqlDbType.BigInt)).Value = txtID.Text
+                        cmd.Parameters.Add(New SqlParameter("@ID", SqlDbType.BigInt)).Value = txtID.Text
 
-                        conn.CommandText = sSQL
+                        cmd.CommandText = sSQL
                     Else
                         ' A new row gets the current user and GETDATE() as both the entered and
                         ' the edited values, so @EditedBy fills both user columns.
                         sSQL = "INSERT INTO Items (SAPNumber,GMPartNumber,ItemNumber,Description,ColorCode,Color,EnteredDate,EnteredBy,EditedDate,EditedBy,IsRightSideTrimPlate,IsRearEndCover) " & _
                         "VALUES(@SAPNumber,@GMPartNumber,@ItemNumber,@Description,@ColorCode,@Color,GETDATE(),@EditedBy,GETDATE(),@EditedBy,@IsRightSideTrimPlate,@IsRearEndCover);SELECT scope_identity();"
 
-                        conn.CommandText = sSQL
+                        cmd.CommandText = sSQL
                     End If
 
-                    conn.Parameters.Add(New SqlParameter("@SAPNumber", SqlDbType.VarChar)).Value = txtSAPNumber.Text
-                    conn.Parameters.Add(New SqlParameter("@GMPartNumber", SqlDbType.VarChar)).Value = txtGMPartNumber.Text
-                    conn.Parameters.Add(New SqlParameter("@ItemNumber", SqlDbType.VarChar)).Value = txtItemNumber.Text
-                    conn.Parameters.Add(New SqlParameter("@Description", SqlDbType.VarChar)).Value = txtDescription.Text
-                    conn.Parameters.Add(New SqlParameter("@ColorCode", SqlDbType.VarChar)).Value = txtColorCode.Text
-                    conn.Parameters.Add(New SqlParameter("@Color", SqlDbType.VarChar)).Value = txtColor.Text
-                    conn.Parameters.Add(New SqlParameter("@EditedBy", SqlDbType.VarChar)).Value = MDI.CURRENTUSER
-                    conn.Parameters.Add(New SqlParameter("@IsRightSideTrimPlate", SqlDbType.Bit)).Value = chkIsRightSideTrimPlate.Checked
-                    conn.Parameters.Add(New SqlParameter("@IsRearEndCover", SqlDbType.Bit)).Value = chkIsRearEndCover.Checked
+                    cmd.Parameters.Add(New SqlParameter("@SAPNumber", SqlDbType.VarChar)).Value = txtSAPNumber.Text
+                    cmd.Parameters.Add(New SqlParameter("@GMPartNumber", SqlDbType.VarChar)).Value = txtGMPartNumber.Text
+                    cmd.Parameters.Add(New SqlParameter("@ItemNumber", SqlDbType.VarChar)).Value = txtItemNumber.Text
+                    cmd.Parameters.Add(New SqlParameter("@Description", SqlDbType.VarChar)).Value = txtDescription.Text
+                    cmd.Parameters.Add(New SqlParameter("@ColorCode", SqlDbType.VarChar)).Value = txtColorCode.Text
+                    cmd.Parameters.Add(New SqlParameter("@Color", SqlDbType.VarChar)).Value = txtColor.Text
+                    cmd.Parameters.Add(New SqlParameter("@EditedBy", SqlDbType.VarChar)).Value = MDI.CURRENTUSER
+                    cmd.Parameters.Add(New SqlParameter("@IsRightSideTrimPlate", SqlDbType.Bit)).Value = chkIsRightSideTrimPlate.Checked
+                    cmd.Parameters.Add(New SqlParameter("@IsRearEndCover", SqlDbType.Bit)).Value = chkIsRearEndCover.Checked
 
                     ' txtID is only filled after this branch runs, so this test still matches the
                     ' SQL text chosen above.
                     If txtID.Text <> "" Then
-                        conn.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     Else
                         ' The SELECT scope_identity() at the end of the insert returns the new
                         ' row's ID. It is written back so a second save updates this row instead
                         ' of inserting another.
-                        txtID.Text = CStr(conn.ExecuteScalar)
+                        txtID.Text = CStr(cmd.ExecuteScalar)
                     End If
 
                     NotSaved = False
@@ -212,24 +212,24 @@ Public Class ItemEntryEdit
 
     Public Sub LoadItem(ID As String)
         Dim reader As SqlDataReader
-        Dim conn As New SqlCommand
+        Dim cmd As New SqlCommand
         Dim sSQL As String
 
         Try
             Cursor.Current = Cursors.WaitCursor
 
-            conn.Connection = MDI.DBConn
+            cmd.Connection = MDI.DBConn
             OpenDBConnection()
 
             LoadItemInCombo(cmbItem, ID, True)
 
             sSQL = "SELECT * FROM Items WHERE ID=@ID"
 
-            conn.CommandText = sSQL
+            cmd.CommandText = sSQL
             ' The ID arrives as text and is sent as BigInt. Text that is not numeric fails at
             ' execution and lands in the Catch below.
-            conn.Parameters.Add(New SqlParameter("@ID", SqlDbType.BigInt)).Value = ID
-            reader = conn.ExecuteReader
+            cmd.Parameters.Add(New SqlParameter("@ID", SqlDbType.BigInt)).Value = ID
+            reader = cmd.ExecuteReader
 
             ' When no row matches, the fields keep whatever they held before.
             If reader.Read Then

@@ -1,8 +1,6 @@
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    'PART SCANNING VARIABLES
-
     Private Sub TurnOffPTLTemp(ByRef dg1 As DataGridView, ByRef dg2 As DataGridView, ByVal RowToExclude As Long)
         dg2.Rows.Clear()
         dg2.ColumnCount = 1
@@ -165,8 +163,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub CheckStationStatusAS1()
-        Dim PartNotScanned As Boolean = False
-        Dim PTLIncomplete As Boolean = False
+        Dim WaitingPick As Boolean = False
+        Dim WaitingScan As Boolean = False
         Dim StationReady As Boolean = True
 
         If txtProductionIDAS1.Text <> "" Then
@@ -174,16 +172,16 @@ Partial Public Class Main
                 ' Column 9 "YES" and not green means a pick is still pending. Column 9 green with
                 ' column 10 "YES" and not green means the picked item still needs its scan.
                 If dgAS1.Rows(i).Cells(9).Value = "YES" And Not dgAS1.Rows(i).Cells(9).Style.BackColor = Color.Green Then 'column numbers change depending upon parts on pallet
-                    PartNotScanned = True
+                    WaitingPick = True
                 ElseIf dgAS1.Rows(i).Cells(9).Value = "YES" And dgAS1.Rows(i).Cells(9).Style.BackColor = Color.Green Then
                     If dgAS1.Rows(i).Cells(10).Value = "YES" And Not dgAS1.Rows(i).Cells(10).Style.BackColor = Color.Green Then 'column numbers change depending upon parts on pallet
-                        PTLIncomplete = True
+                        WaitingScan = True
                     End If
                 End If
 
                 ' The flags only accumulate over the rows, so one pending row keeps the station
                 ' from being ready.
-                If PartNotScanned Or PTLIncomplete Then StationReady = False
+                If WaitingPick Or WaitingScan Then StationReady = False
             Next
 
             ' The torque pass input is read only once no pick or scan is pending. With a
@@ -196,14 +194,14 @@ Partial Public Class Main
             If Not StationTorqueCompleteAS1 Then StationReady = False
 
             ' If both a pending scan and a pending pick exist, WAITING SCAN is shown first.
-            If PTLIncomplete Then
+            If WaitingScan Then
                 StationStatusAS1 = "WAITING SCAN"
                 StationWaitingPickAS1 = False
                 StationWaitingScanAS1 = True
                 StationWaitingTorqueAS1 = False
                 StationCompleteAS1 = False
                 txtScanItemAS1.Focus()
-            ElseIf PartNotScanned Then
+            ElseIf WaitingPick Then
                 StationStatusAS1 = "WAITING PICK"
                 StationWaitingPickAS1 = True
                 StationWaitingScanAS1 = False

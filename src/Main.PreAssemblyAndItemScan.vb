@@ -11,7 +11,7 @@ Partial Class Main
     Private Function ProcessScanStationPreAssembly(ByVal StationID As Long, ByRef dgItems As DataGridView, ByRef txtScan As TextBox, ByRef txtBadge As TextBox, _
                                                    ByRef dgStationPTLInputs As DataGridView, ByRef txtProductionID As TextBox, ByRef txtSAPNumber As TextBox, ByRef txtLessFinish As TextBox, ByRef txtFinish As TextBox, _
                                                    ByRef txtColorCode As TextBox, ByRef txtColor As TextBox) As String
-        Dim strTemp As String = ""
+        Dim errMessage As String = ""
         Dim PartID As String = ""
         Dim ItemLinkID As String = ""
         Dim StationScanID As String = ""
@@ -29,7 +29,7 @@ Partial Class Main
                 ' The scan is copied and the box cleared and disabled so a second scan cannot
                 ' start while this one runs. Within this function it is re-enabled only when the
                 ' part is not found.
-                sSAPNumber = CStr(txtScan.Text)
+                sSAPNumber = txtScan.Text
                 txtScan.Text = ""
                 txtScan.Enabled = False
 
@@ -388,7 +388,7 @@ Partial Class Main
                 Else
                     sdr.Close()
                     ' The caller receives this text as the function result.
-                    strTemp = "PART BARCODE SCANNED NOT FOUND"
+                    errMessage = "PART BARCODE SCANNED NOT FOUND"
                     txtScan.Enabled = True
                     txtScan.Focus()
                 End If
@@ -401,12 +401,12 @@ Partial Class Main
                 Cursor.Current = Cursors.Default
 
             Catch ex As Exception
-                ' After an exception the return value is still whatever strTemp held, usually an
+                ' After an exception the return value is still whatever errMessage held, usually an
                 ' empty string.
                 MessageBox.Show(ex.ToString)
             Finally
                 CloseDBConnection()
-                ProcessScanStationPreAssembly = strTemp
+                ProcessScanStationPreAssembly = errMessage
             End Try
 
             ' Scan and badge are cleared after every attempt, so when the badge box is enabled the
@@ -417,7 +417,7 @@ Partial Class Main
         Else
             ' Precondition not met: nothing is logged or queried, and an empty string is returned.
             txtBadge.Focus()
-            ProcessScanStationPreAssembly = strTemp
+            ProcessScanStationPreAssembly = errMessage
         End If
     End Function
 

@@ -13,9 +13,7 @@ Partial Public Class Main
         Dim UnLoadCurrentPart As Boolean
         Dim ItemFound As Boolean
         Dim Good As Boolean
-        Dim Torque As Boolean
-
-        Dim NewBackColor As System.Drawing.Color
+        Dim WrongPick As Boolean
 
         Dim i As Integer
         Dim j As Integer
@@ -33,7 +31,7 @@ Partial Public Class Main
         ItemFound = False
         code = ""
         Good = False
-        Torque = False
+        WrongPick = False
         ' These flags are set once per tick. UnLoadCurrentPart is cleared again before each
         ' station's pick check, so a sensor at one station does not hold another's fault.
         UnLoadCurrentPart = False
@@ -100,7 +98,7 @@ Partial Public Class Main
                         ' is raised, and Exit For stops checking the remaining sensors for this
                         ' tick.
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultAS1 = True
                             StationStatusAS1 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressAS1.Text, StationFaultAS1, False)
@@ -184,7 +182,7 @@ Partial Public Class Main
                             End If
                         Next
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultAS2 = True
                             StationStatusAS2 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressAS2.Text, StationFaultAS2, False)
@@ -259,7 +257,7 @@ Partial Public Class Main
                             End If
                         Next
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultAS3 = True
                             StationStatusAS3 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressAS3.Text, StationFaultAS3, False)
@@ -334,7 +332,7 @@ Partial Public Class Main
                             End If
                         Next
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultAS4 = True
                             StationStatusAS4 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressAS4.Text, StationFaultAS4, False)
@@ -414,7 +412,7 @@ Partial Public Class Main
                             End If
                         Next
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultPS1 = True
                             StationStatusPS1 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressPS1.Text, StationFaultPS1, False)
@@ -468,7 +466,7 @@ Partial Public Class Main
                             End If
                         Next
                         If Not Good Then
-                            Torque = True
+                            WrongPick = True
                             StationFaultPS2 = True
                             StationStatusPS2 = "WRONG PART PICKED"
                             IO.WriteOutput(txtFaultAddressPS2.Text, StationFaultPS2, False)

@@ -389,13 +389,13 @@ Partial Public Class Main
             LogID = LogSAPBCScan(SLD.BC, txtScanBadge.Text, SLD.PartID, SLD.PartName, SLD.Quantity, SLD.ErrorMsg)
             LoadGridMain()
             If SLD.ErrorMsg = "" Then
-                Dim DialogText As DialogResult = DialogResult.Yes
+                Dim Result As DialogResult = DialogResult.Yes
                 ' A quantity above the threshold needs confirmation. Answering No creates no
                 ' records, but the log row above is kept.
                 If SLD.Quantity > MDI.LABELPRINTQTYTHRESHOLD Then
-                    DialogText = MsgBox("The Label Qty of " & SLD.Quantity & " is greater than the recommended run quantity. Are you sure you want to continue?", MsgBoxStyle.YesNo, "Label Quantity")
+                    Result = MsgBox("The Label Qty of " & SLD.Quantity & " is greater than the recommended run quantity. Are you sure you want to continue?", MsgBoxStyle.YesNo, "Label Quantity")
                 End If
-                If DialogText = DialogResult.Yes Then
+                If Result = DialogResult.Yes Then
                     ' One production record and one label are made per piece, with x as the piece
                     ' number out of the total. For example, a quantity of 3 gives pieces 1 of 3, 2
                     ' of 3 and 3 of 3. A quantity of 0 or less makes none.

@@ -2,12 +2,12 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Maintenance form for one part and its station items, torque settings, alerts and test
-''' instructions. Each panel has its own dirty flag: NotSaved for the part header, NotSavedLabel for
+''' instructions. Each panel has its own dirty flag: NotSaved for the part header, NotSavedPartItem for
 ''' station items, NotSavedAlert for alerts and NotSavedTI for test instructions.
 ''' </summary>
 Public Class PartEntryEdit
     Dim NotSaved As Boolean = False
-    Dim NotSavedLabel As Boolean = False
+    Dim NotSavedPartItem As Boolean = False
     Dim NotSavedAlert As Boolean = False
     Dim NotSavedTI As Boolean = False
 
@@ -283,7 +283,7 @@ Public Class PartEntryEdit
                         txtID.Text = Command.ExecuteScalar()
                     End If
                     NotSaved = False
-                    NotSavedLabel = False
+                    NotSavedPartItem = False
 
                     ' txtID already holds the new ID by now, so the refreshed list can reselect
                     ' the part just inserted.
@@ -293,7 +293,7 @@ Public Class PartEntryEdit
                         txtSAPNumber.Focus()
                     End If
                     NotSaved = False
-                    NotSavedLabel = False
+                    NotSavedPartItem = False
                     Cursor.Current = Cursors.Default
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString)
@@ -354,7 +354,7 @@ Public Class PartEntryEdit
             LoadAlertGrid()
             LoadTIGrid()
             NotSaved = False
-            NotSavedLabel = False
+            NotSavedPartItem = False
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         Finally
@@ -435,8 +435,8 @@ Public Class PartEntryEdit
         LoadItems()
         LoadStations()
         LoadTestInstructions()
-        dtAlertExpire.Value = Now.Date
         ' The default expiry date is today at midnight.
+        dtAlertExpire.Value = Now.Date
         cmbPart.Focus()
     End Sub
 
@@ -585,7 +585,7 @@ Public Class PartEntryEdit
 
             dgPartItem.AutoResizeColumns()
 
-            NotSavedLabel = False
+            NotSavedPartItem = False
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
@@ -600,15 +600,15 @@ Public Class PartEntryEdit
     Private Sub btnNewPartItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewPartItem.Click
         Dim ChangesSaved As DialogResult = Windows.Forms.DialogResult.No
 
-        If NotSavedLabel Then
+        If NotSavedPartItem Then
             ChangesSaved = MsgBox("You have not saved your changes, would you like to save them now?", MsgBoxStyle.YesNoCancel, "Item Not Saved")
         End If
 
         If ChangesSaved = Windows.Forms.DialogResult.Yes Then
-            SaveLabel()
+            SavePartItem()
         ElseIf ChangesSaved = Windows.Forms.DialogResult.No Then ' clear everything
             ClearPartItem()
-            NotSavedLabel = False
+            NotSavedPartItem = False
         End If
     End Sub
 
@@ -655,11 +655,11 @@ Public Class PartEntryEdit
     End Sub
 
     Private Sub btnSavePartItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavePartItem.Click
-        SaveLabel()
+        SavePartItem()
         cmbStation.Focus()
     End Sub
 
-    Public Sub SaveLabel()
+    Public Sub SavePartItem()
         Dim Command As New SqlCommand
         Dim SQLStr As String
 
@@ -704,7 +704,7 @@ Public Class PartEntryEdit
                 ' than updating this one.
                 LoadPartItemGrid()
                 ClearPartItem()
-                NotSavedLabel = False
+                NotSavedPartItem = False
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
@@ -772,12 +772,12 @@ Public Class PartEntryEdit
     Private Sub dgPartItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgPartItem.CellClick
         Dim RN As Long
         Dim CS As DialogResult = Windows.Forms.DialogResult.No
-        If NotSavedLabel Then ' ask if the user wants to save what they've been working on
+        If NotSavedPartItem Then ' ask if the user wants to save what they've been working on
             CS = MsgBox("You have not saved your changes, would you like to save them now?", MsgBoxStyle.YesNoCancel, "Item Not Saved")
         End If
 
         If CS = Windows.Forms.DialogResult.Yes Then
-            SaveLabel() ' call save and have it reloaded
+            SavePartItem() ' call save and have it reloaded
         ElseIf CS = Windows.Forms.DialogResult.No Then ' load selected Item
             RN = e.RowIndex
 
@@ -793,7 +793,7 @@ Public Class PartEntryEdit
                 txtPartItemEnteredBy.Text = dgPartItem.Rows(RN).Cells(13).Value
                 txtPartItemEditedBy.Text = dgPartItem.Rows(RN).Cells(14).Value
             End If
-            NotSavedLabel = False
+            NotSavedPartItem = False
         End If
     End Sub
 

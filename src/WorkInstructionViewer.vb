@@ -86,7 +86,7 @@ Public Class WorkInstructionViewer
         End If
     End Sub
 
-    Private Sub txtScanLabel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtScanPart.KeyDown
+    Private Sub txtScanPart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtScanPart.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' A badge is needed only while the badge box is enabled. If the part or badge is
             ' missing, focus moves to the badge box.
@@ -260,7 +260,7 @@ Public Class WorkInstructionViewer
         End If
     End Sub
 
-    Private Sub btnFaultResetAS1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFaultReset.Click
+    Private Sub btnFaultReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFaultReset.Click
         Dim SupervisorPassword As New SupervisorPassword
         ' The command is sent only after the supervisor dialog returns OK. It carries no part,
         ' badge or item data.
@@ -270,7 +270,7 @@ Public Class WorkInstructionViewer
         End If
     End Sub
 
-    Private Sub btnReleaseCarriageAS1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReleaseCarriage.Click
+    Private Sub btnReleaseCarriage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReleaseCarriage.Click
         Dim SupervisorPassword As New SupervisorPassword
         If SupervisorPassword.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim Action As New ActionObject("CART STOP", MDI.CLIENTLISTENINGPORT, My.Settings.WorkStationID, "", "", "")
