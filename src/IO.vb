@@ -16,7 +16,7 @@ Public Class IO
             If dgOutputs.Rows(i).Cells.Item(0).Value = Address Then
                 found = True
                 dgOutputs.Rows(i).Cells.Item(1).Value = Value
-                ' Value must convert to Boolean, as in "True" or "False". Any other text throws
+                ' Value must convert to Boolean, as in "True", "False" or a number. Any other text throws
                 ' here.
                 If Value Then
                     dgOutputs.Rows(i).Cells.Item(1).Style.BackColor = Color.Green

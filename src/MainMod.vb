@@ -215,7 +215,9 @@ Module MainMod
     End Function
 
     ''' <summary>
-    ''' Every helper in this module uses the shared MDI.DBConn and closes it in its Finally block.
+    ''' Every helper in this module uses the shared MDI.DBConn and closes it in its Finally block,
+    ''' except CreateProductionRecord_RightSideTrimPlate and CreateProductionRecord_RearEndCover,
+    ''' which leave it open for their caller.
     ''' None of them should be called while a caller still has a reader or command in use on that
     ''' connection. Open is skipped when the connection is already open.
     ''' </summary>
