@@ -240,8 +240,8 @@ Public Class ItemEntryEdit
                 txtDescription.Text = CStr(reader("Description"))
                 txtColorCode.Text = CStr(reader("ColorCode"))
                 txtColor.Text = CStr(reader("Color"))
-                txtEnteredBy.Text = CStr(reader("EnteredBy") & " - " & reader("EnteredDate"))
-                txtEditedBy.Text = CStr(reader("EditedBy") & " - " & reader("EditedDate"))
+                txtEnteredBy.Text = reader("EnteredBy") & " - " & reader("EnteredDate")
+                txtEditedBy.Text = reader("EditedBy") & " - " & reader("EditedDate")
 
                 ' The two flag columns may hold NULL. NULL is shown as unchecked.
                 If Not reader("IsRightSideTrimPlate") Is DBNull.Value Then

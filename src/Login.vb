@@ -2,10 +2,10 @@ Imports System.Data.SqlClient
 Public Class Login
     Private DBError As Boolean = False
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnLogin.Click
-        If CheckUserName(Me.txtUserName.Text.ToString, txtPassword.Text.ToString) = True Then
+        If CheckUserName(Me.txtUserName.Text, txtPassword.Text) = True Then
             MDI.MenuStrip.Enabled = True
-            MDI.CURRENTUSER = txtUserName.Text.ToString
-            MDI.ToolStripStatusLabel.Text = txtUserName.Text.ToString
+            MDI.CURRENTUSER = txtUserName.Text
+            MDI.ToolStripStatusLabel.Text = txtUserName.Text
             MDI.MenuStrip.Enabled = True
             If My.Settings.WorkstationName = "" Then
                 MsgBox("Workstation Settings have not been configured on this machine.")
@@ -66,10 +66,10 @@ Public Class Login
         txtUserName.Text = "WI"
         txtPassword.Text = "WI"
 
-        If CheckUserName(Me.txtUserName.Text.ToString, txtPassword.Text.ToString) = True Then
+        If CheckUserName(Me.txtUserName.Text, txtPassword.Text) = True Then
             MDI.MenuStrip.Enabled = True
-            MDI.CURRENTUSER = txtUserName.Text.ToString
-            MDI.ToolStripStatusLabel.Text = txtUserName.Text.ToString
+            MDI.CURRENTUSER = txtUserName.Text
+            MDI.ToolStripStatusLabel.Text = txtUserName.Text
 
             ' Load Work Instruction Screen on Login 
             If ValidatePermission("Work Instruction Viewer") = True Then

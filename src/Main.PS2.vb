@@ -121,7 +121,7 @@ Partial Public Class Main
                 ' ClearPartPS2 empties them. CLng throws if the production ID is not numeric.
                 SaveProduction_RearEndCover(txtProductionIDPS2.Text, True, False, MDI.CURRENTUSER, False)
                 AddPartToTotalGrid(dgTotalsPS2, txtSAPNumberPS2.Text, True)
-                PrintLabel_RearEndCover(CLng((txtProductionIDPS2.Text)))
+                PrintLabel_RearEndCover(CLng(txtProductionIDPS2.Text))
                 StationFaultPS2 = False
                 StationStatusPS2 = "NO PART"
                 StationWaitingPickPS2 = False
@@ -165,7 +165,7 @@ Partial Public Class Main
                 ' the lights of picks still pending are switched off.
                 SaveProduction_RearEndCover(txtProductionIDPS2.Text, True, False, MDI.CURRENTUSER, True)
                 AddPartToTotalGrid(dgTotalsPS2, txtSAPNumberPS2.Text, True)
-                PrintLabel_RearEndCover(CLng((txtProductionIDPS2.Text)))
+                PrintLabel_RearEndCover(CLng(txtProductionIDPS2.Text))
                 TurnOffPTL(dgPS2)
                 StationFaultPS2 = False
                 StationStatusPS2 = "NO PART"
