@@ -269,7 +269,7 @@ Public Class ItemEntryEdit
         End Try
     End Sub
 
-    Private Sub PartEntryEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ItemEntryEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Result As DialogResult
 
         Result = Windows.Forms.DialogResult.No
@@ -291,7 +291,7 @@ Public Class ItemEntryEdit
         End If
     End Sub
 
-    Private Sub PartEntryEdit_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub ItemEntryEdit_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Left = 0
         Me.Top = 0
 

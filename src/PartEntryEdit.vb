@@ -616,7 +616,7 @@ Public Class PartEntryEdit
     ''' Deletes only the PartStationItemLink row, never the Items record. With no link loaded, the
     ''' inputs are just cleared.
     ''' </summary>
-    Private Sub btnLabelDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePartItem.Click
+    Private Sub btnDeletePartItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePartItem.Click
         Dim ans As DialogResult
         Dim Command As New SqlCommand
         Dim RN As Long

@@ -11,7 +11,7 @@ Public Class StationEntryEdit
     Dim NotSavedAlert As Boolean = False
     Dim NotSavedTI As Boolean = False
 
-    Private Sub LoadItems()
+    Private Sub LoadStations()
         Dim comm As New SqlCommand
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -41,7 +41,7 @@ Public Class StationEntryEdit
         ' Only No disposes the form. Yes saves and leaves it open, and Cancel does nothing.
         If NotSaved = True Then result = MsgBox("You have not saved your changes, would you like to save them now?", MsgBoxStyle.YesNoCancel, "Item Not Saved")
         If result = Windows.Forms.DialogResult.Yes Then
-            SaveItem()
+            SaveStation()
         ElseIf result = Windows.Forms.DialogResult.No Then
             Me.Dispose()
         End If
@@ -68,14 +68,14 @@ Public Class StationEntryEdit
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        SaveItem()
+        SaveStation()
     End Sub
 
     ''' <summary>
     ''' Saves the form to Stations: an empty txtID means a new row (INSERT), otherwise the row with
-    ''' that ID is updated. ReloadItem controls whether the combo is refilled afterwards.
+    ''' that ID is updated. ReloadStation controls whether the combo is refilled afterwards.
     ''' </summary>
-    Public Sub SaveItem(Optional ByVal ReloadItem = True)
+    Public Sub SaveStation(Optional ByVal ReloadStation = True)
         Dim comm As New SqlCommand
         ' With an empty name nothing reaches the database; only the message in the Else branch is
         ' shown.
@@ -122,8 +122,8 @@ Public Class StationEntryEdit
                 NotSavedLabel = False
                 ' Refilling the combo adds a new or renamed station to the list and reselects the
                 ' saved row by its ID.
-                If ReloadItem Then
-                    LoadItems()
+                If ReloadStation Then
+                    LoadStations()
                     LoadItemInCombo(cmbItem, txtID.Text, True)
                     txtName.Focus()
                 End If
@@ -142,7 +142,7 @@ Public Class StationEntryEdit
     ''' <summary>
     ''' If no row matches the ID, the fields keep whatever they held before the call.
     ''' </summary>
-    Public Sub LoadItem(ByVal ID As String)
+    Public Sub LoadStation(ByVal ID As String)
         Dim comm As New SqlCommand
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -178,14 +178,14 @@ Public Class StationEntryEdit
         End Try
     End Sub
 
-    Private Sub PartEntryEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub StationEntryEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As DialogResult = DialogResult.No
         If NotSaved = True Then result = MsgBox("You have not saved your changes, would you like to save them now?", MsgBoxStyle.YesNoCancel, "Item Not Saved")
         If result = Windows.Forms.DialogResult.Yes Then
             ' Closing is cancelled on Yes, so the form stays open after saving. Only No lets the
             ' close go ahead.
             e.Cancel = True
-            SaveItem()
+            SaveStation()
         ElseIf result = Windows.Forms.DialogResult.No Then
             Exit Sub
         Else
@@ -193,11 +193,11 @@ Public Class StationEntryEdit
         End If
     End Sub
 
-    Private Sub PartEntryEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StationEntryEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Places the form in the top-left corner each time it loads.
         Me.Left = 0
         Me.Top = 0
-        LoadItems()
+        LoadStations()
         cmbItem.Focus()
     End Sub
 
@@ -207,7 +207,7 @@ Public Class StationEntryEdit
         ClearForm()
         ' An index of -1 (no selection) only clears the form.
         If cmbItem.SelectedIndex >= 0 Then
-            If CType(cmbItem.SelectedItem, ListItem).ID.ToString <> "" Then LoadItem(CType(cmbItem.SelectedItem, ListItem).ID.ToString)
+            If CType(cmbItem.SelectedItem, ListItem).ID.ToString <> "" Then LoadStation(CType(cmbItem.SelectedItem, ListItem).ID.ToString)
         End If
     End Sub
 

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Public Class TestInstructionEntryEdit
-    Private Sub LoadItems()
+    Private Sub LoadTestInstructions()
         Dim cmd As New SqlClient.SqlCommand
         Dim read As SqlClient.SqlDataReader
         Dim SQL As String
@@ -83,7 +83,7 @@ Public Class TestInstructionEntryEdit
                     txtID.Text = cmd.ExecuteScalar
                 End If
 
-                LoadItems()
+                LoadTestInstructions()
                 ' Reselects the saved entry by ID after the list reload, since reloading empties
                 ' the combo.
                 LoadItemInCombo(cmbItem, txtID.Text, True)
@@ -96,7 +96,7 @@ Public Class TestInstructionEntryEdit
             MessageBox.Show("You must enter a Name and File Name before saving.", "Required Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
-    Public Sub LoadItem(ByVal ID As String)
+    Public Sub LoadTestInstruction(ByVal ID As String)
         Dim cmd As New SqlClient.SqlCommand
         Dim read As SqlClient.SqlDataReader
         Dim SQL As String
@@ -158,7 +158,7 @@ Public Class TestInstructionEntryEdit
                         cmd.ExecuteNonQuery()
 
                         ClearForm()
-                        LoadItems()
+                        LoadTestInstructions()
                     End If
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString)
@@ -172,11 +172,11 @@ Public Class TestInstructionEntryEdit
             End If
         End If
     End Sub
-    Private Sub FormEntryEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TestInstructionEntryEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Left = 0
         Me.Top = 0
 
-        LoadItems()
+        LoadTestInstructions()
     End Sub
     Private Sub cmbItem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItem.SelectedIndexChanged
         ' Clear first so a previous entry's fields don't remain if no row matches the new
@@ -185,7 +185,7 @@ Public Class TestInstructionEntryEdit
 
         If cmbItem.SelectedIndex >= 0 Then
             If CType(cmbItem.SelectedItem, ListItem).ID.ToString() <> "" Then
-                LoadItem(CType(cmbItem.SelectedItem, ListItem).ID.ToString())
+                LoadTestInstruction(CType(cmbItem.SelectedItem, ListItem).ID.ToString())
             End If
         End If
     End Sub

@@ -22,7 +22,7 @@ Friend Module Line
                        Mdi.StationEntryEditToolStripMenuItem.PerformClick()
                        Dim f = Forms.StationEntryEdit
                        For n = 1 To 6
-                           f.LoadItem(CStr(n))
+                           f.LoadStation(CStr(n))
                            f.txtAlarmOutputAddress.Text = n & "00"
                            If n <= 4 Then
                                f.txtCartReleaseOutputAddress.Text = n & "01"
