@@ -17,8 +17,6 @@ Friend Module Line
     Friend Sub OpenMain()
         LoginAs("admin", "admin")
         Global.TelviTix.My.MySettings.Default.LabelPrinter = LabelFile
-        ' A Main that another test opened before the addresses were saved holds none of them.
-        Dim addressesNew As Boolean = Not stationsReady
         If Not stationsReady Then
             Ui.Run(Sub()
                        Mdi.StationEntryEditToolStripMenuItem.PerformClick()
@@ -40,9 +38,11 @@ Friend Module Line
                        f.Dispose()
                    End Sub)
             stationsReady = True
+            ' A Main that another test opened before the addresses were saved holds none of them.
+            ReopenMain()
         End If
         ' Production > Main opens IO and Main; if a test closed either, both open afresh.
-        If addressesNew OrElse Not Ui.Get(Function() Forms.Main.Visible AndAlso Forms.IO.Visible) Then ReopenMain()
+        If Not Ui.Get(Function() Forms.Main.Visible AndAlso Forms.IO.Visible) Then ReopenMain()
     End Sub
 
     ''' <summary>Closes IO and Main and opens them again through Production > Main, for what Main
